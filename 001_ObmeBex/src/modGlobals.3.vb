@@ -2,26 +2,7 @@ Imports QualaLin
 Imports DxVBLibA
 Imports TV3DMedia
 
-Module modGlobals
-    ''' <summary>
-    ''' This counter is shared by the whole module, not local to one routine.
-    ''' </summary>
-    Public I As Integer
-    Public Level As Integer
-    Public TV As TVEngine
-    ''' <summary>
-    ''' These arrays are declared without a size. They must be sized and filled before
-    ''' Globals_Position runs.
-    ''' </summary>
-    Public Beca() As TVActor2
-    Public Hero() As TVActor2
-    Public Factory As TVTextureFactory
-    Public Effect As TVGraphicEffect
-    Public IntroSound As TVSoundWave3D
-    Public ClickSound As TVSoundWave3D
-    Public PosisiHero() As D3DVECTOR
-    Public PosisiEnemy() As D3DVECTOR
-
+Partial Module modGlobals
     ''' <summary>
     ''' This shows the wait cursor while the menu assets load. If a load throws, the code below does
     ''' not run. The archive then stays open and the wait cursor stays on.

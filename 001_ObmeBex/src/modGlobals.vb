@@ -8,7 +8,7 @@ Imports DxVBLibA
 ''' Module members are shared by the whole program, so every screen and level reads and writes these
 ''' same fields. "New" fields are created before the first access to the module.
 ''' </summary>
-Module modGlobals
+Partial Module modGlobals
     Public JenisWarna As Integer
     Public PosisiAwal As D3DVECTOR
     Public Sasaran As D3DVECTOR
