@@ -18,12 +18,12 @@ Partial Module modInput
 
         ' The P check runs before the M check, so holding both keys in one frame pauses and then
         ' resumes at once.
-        If Input.IsKeyPressed(CONST_TV_KEY.KEY_P) And Status = "Running Level 6" Then Status = "Paused"
-        If Input.IsKeyPressed(CONST_TV_KEY.KEY_M) And Status = "Paused" Then Status = "Running Level 6"
+        If Input.IsKeyPressed(CONST_TV_KEY.TV_KEY_P) And Status = "Running Level 6" Then Status = "Paused"
+        If Input.IsKeyPressed(CONST_TV_KEY.TV_KEY_M) And Status = "Paused" Then Status = "Running Level 6"
 
         ' Escape stops the music of whichever level is loaded, tears the level down, shows the
         ' menu again and resets the animation states.
-        If Input.IsKeyPressed(CONST_TV_KEY.KEY_ESCAPE) Then
+        If Input.IsKeyPressed(CONST_TV_KEY.TV_KEY_ESCAPE) Then
             'Select Case That Level
             If Level = 1 Then MusikLevel1.Stop_()
             If Level = 2 Then MusikLevel2.Stop_()
@@ -65,7 +65,7 @@ Partial Module modInput
         Dim Vector1 As D3DVECTOR
         Dim Vector2 As D3DVECTOR
 
-        If Input.IsKeyPressed(CONST_TV_KEY.KEY_W) Then
+        If Input.IsKeyPressed(CONST_TV_KEY.TV_KEY_W) Then
             ' From a standstill the one-shot start animation plays. Once the vehicle is moving,
             ' that animation has finished and no steering key is held, it goes back to Static.
             If Speed(2) = 0 Then
@@ -73,7 +73,7 @@ Partial Module modInput
                 Hero(2).PlayAnimation(10)
                 Hero(2).SetAnimationLoop(False)
                 HeroAnimasi(2) = "Mulai"
-            ElseIf Speed(2) > 0 And Hero(2).IsAnimationFinished = True And Not Input.IsKeyPressed(CONST_TV_KEY.KEY_A) And Not Input.IsKeyPressed(CONST_TV_KEY.KEY_D) Then
+            ElseIf Speed(2) > 0 And Hero(2).IsAnimationFinished = True And Not Input.IsKeyPressed(CONST_TV_KEY.TV_KEY_A) And Not Input.IsKeyPressed(CONST_TV_KEY.TV_KEY_D) Then
                 Hero(2).SetAnimationByName("Static")
                 HeroAnimasi(2) = "Static"
             End If
@@ -91,7 +91,7 @@ Partial Module modInput
         End If
 
 
-        If Input.IsKeyPressed(CONST_TV_KEY.KEY_S) Then
+        If Input.IsKeyPressed(CONST_TV_KEY.TV_KEY_S) Then
             Speed(2) = Speed(2) - 0.5
             If Speed(2) < 0 Then Speed(2) = 0
 
@@ -102,7 +102,7 @@ Partial Module modInput
 
         ' With no throttle or brake held, the vehicle coasts and loses Berat per frame, never
         ' going below zero.
-        If Not Input.IsKeyPressed(CONST_TV_KEY.KEY_W) And Not Input.IsKeyPressed(CONST_TV_KEY.KEY_S) Then
+        If Not Input.IsKeyPressed(CONST_TV_KEY.TV_KEY_W) And Not Input.IsKeyPressed(CONST_TV_KEY.TV_KEY_S) Then
             Dayung = 0
             Speed(2) = Speed(2) - Berat
             If Speed(2) < 0 Then Speed(2) = 0
@@ -114,7 +114,7 @@ Partial Module modInput
 
         ' Steering only works while the vehicle is moving. SudutY has to change by the same 2 as
         ' RotateY, because the passengers copy their heading from SudutY.
-        If Input.IsKeyPressed(CONST_TV_KEY.KEY_D) Then
+        If Input.IsKeyPressed(CONST_TV_KEY.TV_KEY_D) Then
             If Speed(2) > 0 Then
                 Hero(2).RotateY(2)
                 SudutY(2) = SudutY(2) + 2
@@ -139,7 +139,7 @@ Partial Module modInput
         End If
 
 
-        If Input.IsKeyPressed(CONST_TV_KEY.KEY_A) Then
+        If Input.IsKeyPressed(CONST_TV_KEY.TV_KEY_A) Then
             If Speed(2) > 0 Then
                 Hero(2).RotateY(-2)
                 SudutY(2) = SudutY(2) - 2
@@ -165,7 +165,7 @@ Partial Module modInput
 
         ' Letting go of both steering keys drops a lean back to Static. The KaL and KiL
         ' transitions are left to finish on their own.
-        If Not Input.IsKeyPressed(CONST_TV_KEY.KEY_A) And Not Input.IsKeyPressed(CONST_TV_KEY.KEY_D) Then
+        If Not Input.IsKeyPressed(CONST_TV_KEY.TV_KEY_A) And Not Input.IsKeyPressed(CONST_TV_KEY.TV_KEY_D) Then
             If HeroAnimasi(2) = "LKa" Or HeroAnimasi(2) = "LKi" Then
                 Hero(2).SetAnimationLoop(False)
                 Hero(2).SetAnimationByName("Static")
@@ -175,7 +175,7 @@ Partial Module modInput
         End If
 
 
-        If Input.IsKeyPressed(CONST_TV_KEY.KEY_UP) Then
+        If Input.IsKeyPressed(CONST_TV_KEY.TV_KEY_UP) Then
             If Speed(1) = 0 Then
                 Hero(1).SetAnimationLoop(False)
                 Hero(1).SetAnimationByName("Mulai")
@@ -194,7 +194,7 @@ Partial Module modInput
             Form1.KecP1.Value = CInt(Speed(1) * 100 / 25)
         End If
 
-        If Input.IsKeyPressed(CONST_TV_KEY.KEY_DOWN) Then
+        If Input.IsKeyPressed(CONST_TV_KEY.TV_KEY_DOWN) Then
             Speed(1) = Speed(1) - 0.5
             If Speed(1) < 0 Then Speed(1) = 0
 
@@ -202,7 +202,7 @@ Partial Module modInput
             Form1.KecP1.Value = CInt(Speed(1) * 100 / 25)
         End If
 
-        If Not Input.IsKeyPressed(CONST_TV_KEY.KEY_DOWN) And Not Input.IsKeyPressed(CONST_TV_KEY.KEY_UP) Then
+        If Not Input.IsKeyPressed(CONST_TV_KEY.TV_KEY_DOWN) And Not Input.IsKeyPressed(CONST_TV_KEY.TV_KEY_UP) Then
             Dayung = 0
             Speed(1) = Speed(1) - Berat
             If Speed(1) < 0 Then Speed(1) = 0
@@ -211,7 +211,7 @@ Partial Module modInput
         End If
 
 
-        If Input.IsKeyPressed(CONST_TV_KEY.KEY_RIGHT) Then
+        If Input.IsKeyPressed(CONST_TV_KEY.TV_KEY_RIGHT) Then
             If Speed(1) > 0 Then
                 Hero(1).RotateY(2)
                 SudutY(1) = SudutY(1) + 2
@@ -235,7 +235,7 @@ Partial Module modInput
             End If
         End If
 
-        If Input.IsKeyPressed(CONST_TV_KEY.KEY_LEFT) Then
+        If Input.IsKeyPressed(CONST_TV_KEY.TV_KEY_LEFT) Then
             If Speed(1) > 0 Then
                 Hero(1).RotateY(-2)
                 SudutY(1) = SudutY(1) - 2
@@ -260,7 +260,7 @@ Partial Module modInput
             End If
         End If
 
-        If Not Input.IsKeyPressed(CONST_TV_KEY.KEY_RIGHT) And Not Input.IsKeyPressed(CONST_TV_KEY.KEY_LEFT) Then
+        If Not Input.IsKeyPressed(CONST_TV_KEY.TV_KEY_RIGHT) And Not Input.IsKeyPressed(CONST_TV_KEY.TV_KEY_LEFT) Then
             If HeroAnimasi(1) = "LKa" Or HeroAnimasi(1) = "LKi" Then
                 Hero(1).SetAnimationLoop(False)
                 Hero(1).SetAnimationByName("Static")

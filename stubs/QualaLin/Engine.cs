@@ -16,7 +16,7 @@ namespace QualaLin
         void Init3DWindowed(int hWnd);
         void OpenPAKFile(string file);
         void ClosePAKFile();
-        void ExtractFromPAK(string file, string target, bool overwrite);
+        void ExtractFromPAK(string file, string target, bool overwrite = true);
         void SetViewport(TVViewport viewport, bool andRender = false);
         void Clear(bool clearOnlyZBuffer = false);
         void RenderToScreen();
@@ -42,7 +42,7 @@ namespace QualaLin
         // The archives are missing: what is asked from them is a blank placeholder.
         public void OpenPAKFile(string file) { }
         public void ClosePAKFile() { }
-        public void ExtractFromPAK(string file, string target, bool overwrite) { }
+        public void ExtractFromPAK(string file, string target, bool overwrite = true) { }
 
         public void SetViewport(TVViewport viewport, bool andRender = false) { Current = viewport; }
 
