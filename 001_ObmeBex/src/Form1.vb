@@ -7,11 +7,14 @@ Public Class Form1
     Private Clicked As Boolean
 
     Private Sub Form1_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
-        Me.Show()
         Init_Engine()
         MainStatus = "Main Page"
         Global_Menu()
         IntroSound.Play()
+    End Sub
+
+    ''' <summary>The frame loop runs once the window is shown, until Global_Unload ends the program.</summary>
+    Private Sub Form1_Shown(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Shown
         Do
             Application.DoEvents()
             Render_Frame()
