@@ -1,5 +1,5 @@
 ''' <summary>
-''' Starts the game's window and engine once, as the program does, and drives it frame by frame
+''' Starts the game's window and engine once, as Form1_Load does, and drives it frame by frame
 ''' through Form1's own calls.
 ''' </summary>
 Module Game
@@ -11,16 +11,39 @@ Module Game
         End Get
     End Property
 
-    ''' <summary>The window and engine as Form1_Load leaves them, on the main page.</summary>
+    ''' <summary>The game as it starts, on the main page with the intro over; a level still loaded is left.</summary>
     Public Sub Start()
         If Not Started Then
-            Window.Init_Engine()
-            Global_Menu()
+            Window.Start_Game()
+            SNEMATime = 50 : AGAMTime = 50 : DIVINETime = 50 : CTSTime = 50
             Started = True
         End If
         If LevelLoading Then Global_Unload_Level()
+        For Each key As Keys In {Keys.Up, Keys.Down, Keys.Left, Keys.Right, Keys.W, Keys.A, Keys.S, Keys.D, Keys.P, Keys.M, Keys.Escape}
+            TVInputEngineClass.Press(key, False)
+        Next
         MainStatus = "Main Page"
         Status = ""
+        FVerMenu = 0
+    End Sub
+
+    ''' <summary>
+    ''' Starts level L for P players and runs it to "Running Level L": levels 1 and 2 through the
+    ''' level page's Start_Level, levels 3 to 6 behind the trial gate, with the calls Start_Level makes.
+    ''' </summary>
+    Public Sub Begin(ByVal L As Integer, Optional ByVal P As Integer = 1)
+        Start()
+        Player = P
+        If L <= 2 Then
+            Window.Start_Level(L)
+        Else
+            Level = L
+            I2 = 0
+            MainStatus = "Level " & L
+            Status = "Starting Level " & L
+            Loading_Level()
+        End If
+        Assert.True(RunUntil("Running Level " & L), "Status stayed " & Status)
     End Sub
 
     ''' <summary>Runs frames until Status is Wanted, at most Limit frames; returns whether it got there.</summary>
@@ -32,12 +55,17 @@ Module Game
         Return Status = Wanted
     End Function
 
-    ''' <summary>Holds the key down in the game's window for Frames frames.</summary>
-    Public Sub Hold(ByVal Key As Keys, ByVal Frames As Integer)
-        TVInputEngineClass.Press(Key, True)
+    ''' <summary>Runs Frames frames.</summary>
+    Public Sub Run(ByVal Frames As Integer)
         For N As Integer = 1 To Frames
             Window.Render_Frame()
         Next
+    End Sub
+
+    ''' <summary>Holds the key down in the game's window for Frames frames.</summary>
+    Public Sub Hold(ByVal Key As Keys, ByVal Frames As Integer)
+        TVInputEngineClass.Press(Key, True)
+        Run(Frames)
         TVInputEngineClass.Press(Key, False)
     End Sub
 End Module

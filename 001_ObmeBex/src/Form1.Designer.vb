@@ -36,18 +36,18 @@ Partial Class Form1
         '
         Me.PictureBox1.Location = New System.Drawing.Point(0, 0)
         Me.PictureBox1.Name = "PictureBox1"
-        Me.PictureBox1.Size = New System.Drawing.Size(1024, 768)
+        Me.PictureBox1.Size = New System.Drawing.Size(1024, 728)
         Me.PictureBox1.BackgroundImageLayout = System.Windows.Forms.ImageLayout.None
         '
         'PictureBox2 and PictureBox3: the two halves of the split screen (Viewport1, Viewport2)
         '
         Me.PictureBox2.Location = New System.Drawing.Point(0, 0)
         Me.PictureBox2.Name = "PictureBox2"
-        Me.PictureBox2.Size = New System.Drawing.Size(511, 768)
+        Me.PictureBox2.Size = New System.Drawing.Size(511, 728)
         Me.PictureBox2.Visible = False
         Me.PictureBox3.Location = New System.Drawing.Point(513, 0)
         Me.PictureBox3.Name = "PictureBox3"
-        Me.PictureBox3.Size = New System.Drawing.Size(511, 768)
+        Me.PictureBox3.Size = New System.Drawing.Size(511, 728)
         Me.PictureBox3.Visible = False
         '
         'PictureBox4: the menu's volume strip, with SuaraBar and Label2 on it

@@ -4,13 +4,10 @@
 ''' </summary>
 Public Class Form1
     ''' <summary>A click on the menu waits here for the next frame to find its button.</summary>
-    Private Clicked As Boolean
+    Friend Clicked As Boolean
 
     Private Sub Form1_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
-        Init_Engine()
-        MainStatus = "Main Page"
-        Global_Menu()
-        IntroSound.Play()
+        Start_Game()
     End Sub
 
     ''' <summary>The frame loop runs once the window is shown, until Global_Unload ends the program.</summary>
@@ -25,9 +22,9 @@ Public Class Form1
     ''' <summary>
     ''' The engine draws in this window: Viewport3 on PictureBox1 for the menu and one player,
     ''' Viewport1 and Viewport2 on PictureBox2 and PictureBox3 for two. Sizes are on a 1024x768
-    ''' base, scaled by RatioW and RatioH.
+    ''' base, scaled by RatioW and RatioH. Then the main menu is loaded and the intro plays.
     ''' </summary>
-    Public Sub Init_Engine()
+    Public Sub Start_Game()
         RatioW = ClientSize.Width
         RatioH = ClientSize.Height
         TV.Init3DWindowed(Handle.ToInt32())
@@ -38,6 +35,9 @@ Public Class Form1
         SoundEngine.Init(Handle.ToInt32())
         Listener = SoundEngine.GetListener()
         Listener2 = SoundEngine.GetListener()
+        MainStatus = "Main Page"
+        Global_Menu()
+        IntroSound.Play()
     End Sub
 
     ''' <summary>One frame: the menu, or the step of the level by its Status, then the views in use.</summary>
@@ -193,6 +193,7 @@ Public Class Form1
             Exit Sub
         End If
         Level = N
+        I2 = 0
         MainStatus = "Level " & N
         Status = "Starting Level " & N
         Label1.Visible = True

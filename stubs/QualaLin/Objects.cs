@@ -9,9 +9,9 @@ using DxVBLibA;
 namespace QualaLin
 {
     /// <summary>
-    /// The placeholder volume of an object whose model is missing: a sphere of Radius model units
-    /// around its position, scaled by its largest scale factor. It exists once a model has been
-    /// loaded; a disabled or destroyed object has none.
+    /// The placeholder volume of an object whose model is missing: an upright column of Radius
+    /// model units around its position, scaled by its largest scale factor. It exists once a model
+    /// has been loaded; a disabled or destroyed object has none.
     /// </summary>
     public class Volume
     {
@@ -21,17 +21,17 @@ namespace QualaLin
         public bool Loaded, Enabled = true;
         public readonly Dictionary<int, int> Textures = new Dictionary<int, int>();
 
-        /// <summary>Does the segment from start to end pass through the volume?</summary>
+        /// <summary>Does the segment from start to end, seen from above, pass through the column?</summary>
         public bool Hit(D3DVECTOR start, D3DVECTOR end)
         {
             if (!Loaded || !Enabled) return false;
             float radius = Radius * Math.Max(Math.Abs(Scale.x), Math.Max(Math.Abs(Scale.y), Math.Abs(Scale.z)));
-            float dx = end.x - start.x, dy = end.y - start.y, dz = end.z - start.z;
-            float length = dx * dx + dy * dy + dz * dz;
-            float t = length == 0 ? 0 : ((Position.x - start.x) * dx + (Position.y - start.y) * dy + (Position.z - start.z) * dz) / length;
+            float dx = end.x - start.x, dz = end.z - start.z;
+            float length = dx * dx + dz * dz;
+            float t = length == 0 ? 0 : ((Position.x - start.x) * dx + (Position.z - start.z) * dz) / length;
             t = Math.Max(0, Math.Min(1, t));
-            float cx = start.x + t * dx - Position.x, cy = start.y + t * dy - Position.y, cz = start.z + t * dz - Position.z;
-            return cx * cx + cy * cy + cz * cz <= radius * radius;
+            float cx = start.x + t * dx - Position.x, cz = start.z + t * dz - Position.z;
+            return cx * cx + cz * cz <= radius * radius;
         }
 
         public void CopyTo(Volume copy)
