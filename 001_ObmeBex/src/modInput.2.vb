@@ -21,11 +21,11 @@ Partial Module modInput
         HeroCityOldPos(2) = Hero(2).GetPosition
         'Beginning Check Input
 
-        If Input.IsKeyPressed(CONST_TV_KEY.TV_KEY_PAUSE) = True And Status = "Running Level 1" Then
+        If Input.IsKeyPressed(CONST_TV_KEY.TV_KEY_P) = True And Status = "Running Level 1" Then
             Status = "Paused"
         End If
 
-        If Input.IsKeyPressed(CONST_TV_KEY.TV_KEY_SYSRQ) = True And Status = "Paused" Then
+        If Input.IsKeyPressed(CONST_TV_KEY.TV_KEY_M) = True And Status = "Paused" Then
             Status = "Running Level 1"
         End If
 
@@ -68,6 +68,7 @@ Partial Module modInput
 
             MainStatus = "Main Page"
             Effect.FadeIn(1000)
+            Exit Sub
         End If
         '**************** Control Player 2 *******************
         If Input.IsKeyPressed(CONST_TV_KEY.TV_KEY_W) Then
@@ -120,14 +121,14 @@ Partial Module modInput
 
         ' Steering only works while the boat is moving. SudutY must change by the same 1.5 as
         ' RotateY, because the passenger placement reads SudutY.
-        If Input.IsKeyPressed(CONST_TV_KEY.TV_KEY_G) Then
+        If Input.IsKeyPressed(CONST_TV_KEY.TV_KEY_D) Then
             If Speed(2) > 0 Then
                 Hero(2).RotateY(1.5)
                 SudutY(2) = SudutY(2) + 1.5
             End If
         End If
 
-        If Input.IsKeyPressed(CONST_TV_KEY.TV_KEY_F) Then
+        If Input.IsKeyPressed(CONST_TV_KEY.TV_KEY_A) Then
             If Speed(2) > 0 Then
                 Hero(2).RotateY(-1.5)
                 SudutY(2) = SudutY(2) - 1.5
