@@ -228,6 +228,7 @@ Partial Module modGlobals
         Form1.Panel1.Visible = False
         Form1.PictureBox4.Visible = True
         Form1.PictureBox1.Visible = True
+        Form1.PictureBox1.Enabled = True
         Form1.PictureBox1.BringToFront()
         Form1.TBerjalan.BringToFront()
         Form1.TBerjalan.Refresh()
