@@ -19,6 +19,7 @@ Public Class FinishTests
             TVInputEngineClass.Press(Keys.Up, False)
             Game.Run(79)
             Assert.Equal(L, TotalPosisiFinish)
+            Assert.Equal(PosisiHero(1).z - 47 * Math.CosT(SudutY(1)), CameraOf(Viewport3).z, 1)
             Game.Run(1)
             ' Places 1 to 3 win and show the winner page for 80 frames; the others lose.
             Assert.Equal(L <= 3, Status = "Player 1 Win")

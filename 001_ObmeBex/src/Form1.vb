@@ -32,6 +32,7 @@ Public Class Form1
         Viewport2.SetHWND(PictureBox3.Handle.ToInt32())
         Viewport3.SetHWND(PictureBox1.Handle.ToInt32())
         TV.SetViewport(Viewport3)
+        Cam = Viewport3.GetCamera()
         SoundEngine.Init(Handle.ToInt32())
         Listener = SoundEngine.GetListener()
         Listener2 = SoundEngine.GetListener()
