@@ -141,6 +141,7 @@ Partial Module modEnemy
                 Beca(I).SetPosition(PosisiAkhir.x, -83, PosisiAkhir.z)
             End If
             Beca(I).SetRotation(0, Math.Direction2Ang(Sasaran.x - Beca(I).GetPosition.x, Sasaran.z - Beca(I).GetPosition.z), 0)
+            PosisiEnemy(I) = Beca(I).GetPosition
             I = I + 1
 
         End While

@@ -162,7 +162,7 @@ Partial Module modEnemy
             End If
 
             Beca(I).SetRotation(0, Math.Direction2Ang(Sasaran.x - Beca(I).GetPosition.x, Sasaran.z - Beca(I).GetPosition.z), 0)
-
+            PosisiEnemy(I) = Beca(I).GetPosition()
         Next
     End Sub
 
