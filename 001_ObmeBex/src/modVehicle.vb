@@ -25,7 +25,6 @@ Partial Module modVehicle
             Car_Moving_Level1()
             Bajaj_Moving_Level1()
             Kereta_Moving_Level1()
-            Enemy_Moving_Level1()
         End If
     End Sub
 
@@ -34,7 +33,6 @@ Partial Module modVehicle
             Car_Moving_Level2()
             Bajaj_Moving_Level2()
             Kereta_Moving_Level2()
-            Enemy_Moving_Level2()
         End If
     End Sub
 
@@ -43,7 +41,6 @@ Partial Module modVehicle
             Car_Moving_Level3()
             Bajaj_Moving_Level3()
             Kereta_Moving_Level3()
-            Enemy_Moving_Level3()
         End If
     End Sub
 
@@ -52,7 +49,6 @@ Partial Module modVehicle
             Car_Moving_Level4()
             Bajaj_Moving_Level4()
             Kereta_Moving_Level4()
-            Enemy_Moving_Level4()
         End If
     End Sub
 
@@ -61,7 +57,6 @@ Partial Module modVehicle
             Car_Moving_Level5()
             Bajaj_Moving_Level5()
             Kereta_Moving_Level5()
-            Enemy_Moving_Level5()
         End If
     End Sub
 
@@ -70,7 +65,6 @@ Partial Module modVehicle
             Car_Moving_Level6()
             Bajaj_Moving_Level6()
             Kereta_Moving_Level6()
-            Enemy_Moving_Level6()
         End If
     End Sub
 
