@@ -43,13 +43,13 @@ Partial Module modEnemy
 
         ' Both ends get the same 150-unit offset, so the segment keeps the length and direction of
         ' PosisiAwal to PosisiAkhir.
-        GarisPandangan2.x = PosisiAwal.x + (150 * Math.SinT(j))
+        GarisPandangan2.x = PosisiAwal.x + (150 * Math.SinT(SudutYBeca))
         GarisPandangan2.y = PosisiAwal.y
-        GarisPandangan2.z = PosisiAwal.z + (150 * Math.CosT(j))
-        GarisPandangan.x = PosisiAkhir.x + (150 * Math.SinT(j))
+        GarisPandangan2.z = PosisiAwal.z + (150 * Math.CosT(SudutYBeca))
+        GarisPandangan.x = PosisiAkhir.x + (150 * Math.SinT(SudutYBeca))
         ' The far end uses the start height, so the test segment stays level.
         GarisPandangan.y = PosisiAwal.y
-        GarisPandangan.z = PosisiAkhir.z + (150 * Math.CosT(j))
+        GarisPandangan.z = PosisiAkhir.z + (150 * Math.CosT(SudutYBeca))
 
         GarisPandangan8.x = PosisiAwal.x + (10 * Math.SinT(S))
         GarisPandangan8.y = PosisiAkhir.y
@@ -178,12 +178,12 @@ Partial Module modEnemy
             Sudut = Sudut + 360
         End If
 
-        GarisPandangan2.x = PosisiAwal.x + (150 * Math.SinT(j))
+        GarisPandangan2.x = PosisiAwal.x + (150 * Math.SinT(SudutYBeca))
         GarisPandangan2.y = PosisiAwal.y
-        GarisPandangan2.z = PosisiAwal.z + (150 * Math.CosT(j))
-        GarisPandangan.x = PosisiAkhir.x + (150 * Math.SinT(j))
+        GarisPandangan2.z = PosisiAwal.z + (150 * Math.CosT(SudutYBeca))
+        GarisPandangan.x = PosisiAkhir.x + (150 * Math.SinT(SudutYBeca))
         GarisPandangan.y = PosisiAwal.y
-        GarisPandangan.z = PosisiAkhir.z + (150 * Math.CosT(j))
+        GarisPandangan.z = PosisiAkhir.z + (150 * Math.CosT(SudutYBeca))
 
         GarisPandangan8.x = PosisiAwal.x + (10 * Math.SinT(S))
         GarisPandangan8.y = PosisiAkhir.y
