@@ -287,7 +287,7 @@ Partial Module modGlobals
             ' In split screen, both halves get the busted texture, sized to PictureBox2 and
             ' PictureBox3.
             If FinishingTime < 40 Then
-                Status = "Lossing Level 1"
+                Status = "Lossing Level " & Level
 
                 Screen.DRAW_Texture(Glob.GetTex("Busted"), 0, 0, Form1.PictureBox2.Width, Form1.PictureBox2.Height)
                 Screen.DRAW_Texture(Glob.GetTex("Busted"), 0, 0, Form1.PictureBox3.Width, Form1.PictureBox3.Height)
