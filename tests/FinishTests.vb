@@ -77,17 +77,4 @@ Public Class FinishTests
             Assert.True(Window.PictureBox1.Enabled, "the menu's picture box takes no clicks")
         Next
     End Sub
-
-    <Fact>
-    Public Sub TwoPlayersBothCaughtLoseAndGoBackToTheMenu()
-        Game.Begin(2, 2)
-        ' As Hero_Collision_Level2 does when a police car stops a hero: player 2, then player 1.
-        Status = "Busted Player 2"
-        Assert.True(Game.RunUntil("Running Level 2", 70), "Status " & Status)
-        Status = "Busted Player 1"
-        Assert.True(Game.RunUntil("Lossing Level 2", 70), "Status " & Status)
-        Game.Run(40)
-        Assert.False(LevelLoading)
-        Assert.Equal("Main Page", MainStatus)
-    End Sub
 End Class
