@@ -12,12 +12,6 @@ Public Class HeroCollisionTests
         Return If(L Mod 3 = 1, City1, If(L Mod 3 = 2, City2, City3))
     End Function
 
-    ''' <summary>Stands Thing D units straight ahead of hero H, which starts every level heading along +z.</summary>
-    Private Shared Sub PutAhead(ByVal Thing As Object, ByVal H As Integer, ByVal D As Single)
-        Dim P As D3DVECTOR = Hero(H).GetPosition
-        Thing.SetPosition(P.x, P.y, P.z + D)
-    End Sub
-
     <Fact>
     Public Sub CityWarningStartLineAndVehiclesStopTheHeroAndAPedestrianRidesAlong()
         For L As Integer = 1 To 6
@@ -27,12 +21,12 @@ Public Class HeroCollisionTests
             For N As Integer = 0 To Things.Length - 1
                 Dim Start As D3DVECTOR = Hero(1).GetPosition, Was As D3DVECTOR = Things(N).GetPosition
                 ' An opponent is small: it stands just in front of the hero.
-                PutAhead(Things(N), 1, If(N = 6, 0.5!, 25))
+                Game.PutAhead(Things(N), Hero(1).GetPosition, SudutY(1), If(N = 6, 0.5!, 25))
                 Game.Hold(Keys.Up, 1)
                 Assert.True(HeroLanggar(1) And Speed(1) = 0 And Hero(1).GetPosition.z = Start.z, "Level " & L & ": the hero went through thing " & N)
                 Things(N).SetPosition(Was.x, Was.y, Was.z)
             Next
-            PutAhead(SHuman01, 1, 25)
+            Game.PutAhead(SHuman01, Hero(1).GetPosition, SudutY(1), 25)
             Game.Hold(Keys.Up, 20)
             Dim Seat As D3DVECTOR = Penumpang01(1).GetPosition, Here As D3DVECTOR = Hero(1).GetPosition
             Assert.True(AdaPenumpang(1, 1) And CType(Penumpang01(1), Volume).Enabled, "Level " & L & ": no passenger")
@@ -46,7 +40,7 @@ Public Class HeroCollisionTests
         For L As Integer = 1 To 6
             Game.Begin(L)
             Dim Start As D3DVECTOR = Hero(1).GetPosition, Was As D3DVECTOR = Car(1).GetPosition
-            PutAhead(Car(1), 1, 25)
+            Game.PutAhead(Car(1), Hero(1).GetPosition, SudutY(1), 25)
             Game.Hold(Keys.Up, 3)
             Assert.Equal(Start.z, Hero(1).GetPosition.z)
             Car(1).SetPosition(Was.x, Was.y, Was.z)
@@ -62,7 +56,7 @@ Public Class HeroCollisionTests
             Game.Begin(L)
             Dim Max As Integer = HeroMaxSpeed(1)
             Speed(1) = Max
-            PutAhead(SHuman01, 1, 25)
+            Game.PutAhead(SHuman01, Hero(1).GetPosition, SudutY(1), 25)
             Game.Hold(Keys.Up, 10)
             Assert.True(Speed(1) <= HeroMaxSpeed(1) And HeroMaxSpeed(1) < Max, "Level " & L & ": speed " & Speed(1))
             Game.Run(150)
@@ -77,7 +71,7 @@ Public Class HeroCollisionTests
         For L As Integer = 1 To 6
             Game.Begin(L, 2)
             Dim Was As D3DVECTOR = SHuman01.GetPosition
-            PutAhead(SHuman01, 2, 25)
+            Game.PutAhead(SHuman01, Hero(2).GetPosition, SudutY(2), 25)
             Game.Hold(Keys.W, 1)
             Assert.InRange(Window.WPP2.Value, 98, 100)
             ' The pedestrian is on board now: the one in the street goes back to its place.

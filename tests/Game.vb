@@ -62,6 +62,11 @@ Module Game
         Next
     End Sub
 
+    ''' <summary>Stands Thing D units from At along heading A, the way the game's headings point.</summary>
+    Public Sub PutAhead(ByVal Thing As Object, ByVal At As DxVBLibA.D3DVECTOR, ByVal A As Single, ByVal D As Single)
+        Thing.SetPosition(At.x + D * Math.SinT(A), At.y, At.z + D * Math.CosT(A))
+    End Sub
+
     ''' <summary>Holds the key down in the game's window for Frames frames.</summary>
     Public Sub Hold(ByVal Key As Keys, ByVal Frames As Integer)
         TVInputEngineClass.Press(Key, True)

@@ -4,11 +4,6 @@ Imports DxVBLibA
 Public Class OpponentTests
     Friend Shared ReadOnly Levels As Integer() = {1, 2, 3, 4, 5, 6}
 
-    ''' <summary>Puts Obj D units from (x, z) of At along heading A, as a rider or vehicle on the road would stand.</summary>
-    Friend Shared Sub PlaceAhead(ByVal Obj As Object, ByVal At As D3DVECTOR, ByVal A As Single, ByVal D As Single)
-        Obj.SetPosition(At.x + D * Math.SinT(A), At.y, At.z + D * Math.CosT(A))
-    End Sub
-
     ''' <summary>The heading Beca N rides next, to its lane's next waypoint not yet reached, as Enemy_Moving takes it.</summary>
     Private Shared Function Heading(ByVal N As Integer) As Single
         Dim P As D3DVECTOR = Beca(N).GetPosition(), T As D3DVECTOR = Waypoint(N, 1)
@@ -64,14 +59,14 @@ Public Class OpponentTests
             Game.Run(20)
             JalurBeca(2) = 3
             Dim Was As D3DVECTOR = Car(1).GetPosition()
-            PlaceAhead(Car(1), Beca(2).GetPosition(), Heading(2), 155)
+            Game.PutAhead(Car(1), Beca(2).GetPosition(), Heading(2), 155)
             Game.Run(1)
             Assert.True(JalurBeca(2) <> 3 And SpeedBeca(2) > 1, "Level " & L & ": lane " & JalurBeca(2) & ", speed " & SpeedBeca(2))
             Car(1).SetPosition(Was.x, Was.y, Was.z)
 
             Dim Lane As Integer = JalurBeca(2)
             JalurBeca(3) = Lane
-            PlaceAhead(Beca(3), Beca(2).GetPosition(), Heading(2), 5)
+            Game.PutAhead(Beca(3), Beca(2).GetPosition(), Heading(2), 5)
             Game.Run(1)
             Assert.True(Lane <> JalurBeca(2) And SpeedBeca(2) = 0, "Level " & L & ": lane " & JalurBeca(2) & ", speed " & SpeedBeca(2))
         Next
@@ -101,7 +96,7 @@ Public Class TrafficTests
     <Fact>
     Public Sub HittingAPoliceCarIsBustedAndTheRaceEndsOnTheMainPage()
         Game.Begin(1)
-        OpponentTests.PlaceAhead(Car(15), Hero(1).GetPosition(), SudutY(1), 5)
+        Game.PutAhead(Car(15), Hero(1).GetPosition(), SudutY(1), 5)
         Assert.True(Game.RunUntil("Busted Player 1", 2), "Status " & Status)
         Assert.True(BackOnTheMenu(), "Status " & Status)
         Assert.Equal("Main Page", MainStatus)
@@ -112,8 +107,8 @@ Public Class TrafficTests
     Public Sub TwoBustedPlayersEndTheRaceInEveryLevel()
         For Each L As Integer In OpponentTests.Levels
             Game.Begin(L, 2)
-            OpponentTests.PlaceAhead(Kereta(5), Hero(1).GetPosition(), SudutY(1), 5)
-            OpponentTests.PlaceAhead(Kereta(10), Hero(2).GetPosition(), SudutY(2), 5)
+            Game.PutAhead(Kereta(5), Hero(1).GetPosition(), SudutY(1), 5)
+            Game.PutAhead(Kereta(10), Hero(2).GetPosition(), SudutY(2), 5)
             Assert.True(Game.RunUntil("Busted Player 2", 2) AndAlso Game.RunUntil("Running Level " & L, 70), "Level " & L & ": " & Status)
             Assert.True(BackOnTheMenu(), "Level " & L & ": " & Status)
         Next
@@ -134,11 +129,11 @@ Public Class TrafficTests
         For Each L As Integer In OpponentTests.Levels
             Game.Begin(L)
             Dim Was As D3DVECTOR = Car(1).GetPosition()
-            OpponentTests.PlaceAhead(Car(1), Hero(1).GetPosition(), SudutY(1), 5)
+            Game.PutAhead(Car(1), Hero(1).GetPosition(), SudutY(1), 5)
             Game.Run(1)
             Assert.True(HeroLanggar(1) And Status = "Running Level " & L, "Level " & L & ": " & Status)
             Car(1).SetPosition(Was.x, Was.y, Was.z)
-            OpponentTests.PlaceAhead(Kereta(5), Hero(1).GetPosition(), SudutY(1), 5)
+            Game.PutAhead(Kereta(5), Hero(1).GetPosition(), SudutY(1), 5)
             Game.Run(1)
             Assert.Equal("Busted Player 1", Status)
         Next
