@@ -29,14 +29,12 @@ namespace QualaLin
 
     public class TVEngineClass : TVEngine
     {
-        /// <summary>The window the engine was set up in; the input stand-in reads its keys.</summary>
-        public static Control Window;
         internal static TVViewport Current;
 
+        /// <summary>The engine is set up in this window; the input stand-in reads its keys.</summary>
         public void Init3DWindowed(int hWnd)
         {
-            Window = Control.FromHandle(new IntPtr(hWnd));
-            TVInputEngineClass.Listen(Window);
+            TVInputEngineClass.Listen(Control.FromHandle(new IntPtr(hWnd)));
         }
 
         // The archives are missing: what is asked from them is a blank placeholder.
