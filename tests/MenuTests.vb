@@ -56,9 +56,17 @@ Public Class MenuTests
 
         Click(412, 300)
         Assert.Equal(1, Player)
-        Click(162, 280)
+        Click(412, 280)
         Assert.True(LevelLoading)
-        Assert.Equal("Starting Level 1", Status)
+        Assert.Equal("Starting Level 2", Status)
+
+        ' Back from the race the mouse rests over "1 Player": only a new click on the menu counts.
+        Assert.True(Game.RunUntil("Running Level 2"), "Status stayed " & Status)
+        Game.Hold(Keys.Escape, 1)
+        Game.Run(3)
+        Assert.Equal("Main Page", MainStatus)
+        Click(412, 300)
+        Assert.Equal("Level Page", MainStatus)
     End Sub
 
     ''' <summary>The game runs in its own process: the Exit page's Berhenti ends it through Global_Unload.</summary>

@@ -74,6 +74,8 @@ Public Class Form1
             Case "Lossing Level " & Level
                 Global_Lossing()
         End Select
+        ' A click made while a level runs is not for the menu that comes back after it.
+        Clicked = False
         If Not LevelLoading Then Exit Sub
         ' The split-screen winning pages are drawn and shown by Global_Winning itself.
         If Player = 2 And Status Like "Player ? Win" Then Exit Sub
