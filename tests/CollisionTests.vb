@@ -2,7 +2,7 @@ Imports DxVBLibA
 Imports QualaLin
 
 ''' <summary>
-''' Job 7, hero collisions, through CheckInputLevelN and modHeroes in every level: the city,
+''' Hero collisions, through CheckInputLevelN and modHeroes in every level: the city,
 ''' warning and start line block the hero, vehicles stop it, and pedestrians it hits ride along as
 ''' passengers, slowing it, on WPP1 or WPP2.
 ''' </summary>
@@ -84,7 +84,7 @@ Public Class HeroCollisionTests
     End Sub
 End Class
 
-''' <summary>Job 10: pedestrians walk (Human_Walk) and the lights follow heroes and opponents, in every level.</summary>
+''' <summary>Pedestrians walk (Human_Walk) and the lights follow heroes and opponents, in every level.</summary>
 Public Class StreetLifeTests
     <Fact>
     Public Sub PedestriansWalkAndLightsFollowHeroesAndOpponents()

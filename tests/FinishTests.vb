@@ -1,4 +1,4 @@
-''' <summary>The finish of a race (job 11) and the two-player race (issue 7).</summary>
+''' <summary>The finish of a race and the two-player race.</summary>
 Public Class FinishTests
     Private Shared Function CameraOf(ByVal View As TVViewport) As DxVBLibA.D3DVECTOR
         Return CType(View.GetCamera, TVCameraClass).Position

@@ -1,6 +1,6 @@
 Imports DxVBLibA
 
-''' <summary>Job 8: the opponents Beca(2) to Beca(10) in all six levels, one player.</summary>
+''' <summary>The opponents Beca(2) to Beca(10) in all six levels, one player.</summary>
 Public Class OpponentTests
     Friend Shared ReadOnly Levels As Integer() = {1, 2, 3, 4, 5, 6}
 
@@ -73,7 +73,7 @@ Public Class OpponentTests
     End Sub
 End Class
 
-''' <summary>Job 9: Bajaj, Kereta and cars on their routes, and the police, in all six levels, one player.</summary>
+''' <summary>Bajaj, Kereta and cars on their routes, and the police, in all six levels, one player.</summary>
 Public Class TrafficTests
     <Fact>
     Public Sub TrafficDrivesItsRoutesInEveryLevel()
