@@ -1,4 +1,4 @@
-// Stand-in for the engine's type library: the interfaces that the interop classes of 002_QualaLin
+// Stand-in for the engine's type library: the interfaces that the interop classes of QualaLin
 // implement but the game never calls, and the event interfaces and delegates of its event
 // providers. No engine object raises these events here.
 namespace QualaLin
