@@ -9,7 +9,7 @@ Partial Module modEnemy
         Dim BocorMobil7 As D3DVECTOR
         Dim BocorMobil8 As D3DVECTOR
         Dim Arah As Boolean
-        Dim Sudut As Single
+        Dim Sudut As Single = SudutYBeca
         ' Heading plus 90 gives the sideways direction, wrapped into -180..180. For example, 120
         ' becomes 210, then -150.
         Dim SudutY As Single = SudutYBeca + 90
