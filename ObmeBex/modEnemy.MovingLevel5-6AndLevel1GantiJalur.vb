@@ -78,7 +78,7 @@ Partial Module modEnemy
                 ' On a hit the racer does not advance. It is pushed 7 units back against its
                 ' heading, its speed is zeroed and the flag is cleared, so the next frame starts
                 ' fresh.
-                Beca(I).SetPosition(PosisiAwal.x - 7 * Math.CosT(SudutYBeca(I)), 156, PosisiAwal.z - 7 * Math.SinT(SudutYBeca(I)))
+                Beca(I).SetPosition(PosisiAwal.x - 7 * Math.SinT(SudutYBeca(I)), 156, PosisiAwal.z - 7 * Math.CosT(SudutYBeca(I)))
                 SpeedBeca(I) = 0
                 BecaAnimasi(I) = "Static"
                 Beca(I).SetAnimationByName("Static")
@@ -132,7 +132,7 @@ Partial Module modEnemy
             Enemy_Level6_GantiJalur(I, PosisiAwal, PosisiAkhir, SudutYBeca(I))
             LanggarBeca(I) = Enemy_Level3_Coliding(I, PosisiAwal, PosisiAkhir, SudutYBeca(I))
             If LanggarBeca(I) Then
-                Beca(I).SetPosition(PosisiAwal.x - 7 * Math.CosT(SudutYBeca(I)), -83, PosisiAwal.z - 7 * Math.SinT(SudutYBeca(I)))
+                Beca(I).SetPosition(PosisiAwal.x - 7 * Math.SinT(SudutYBeca(I)), -83, PosisiAwal.z - 7 * Math.CosT(SudutYBeca(I)))
                 SpeedBeca(I) = 0
                 BecaAnimasi(I) = "Static"
                 Beca(I).SetAnimationByName("Static")

@@ -61,7 +61,7 @@ Partial Module modEnemy
             If LanggarBeca(I) = True Then
                 ' On a hit, the rider is pushed 7 units back against its heading from the start
                 ' point, speed drops to 0, and the flag is cleared for the next call.
-                Beca(I).SetPosition(PosisiAwal.x - (7 * Math.CosT(SudutYBeca(I))), 5, PosisiAwal.z - (7 * Math.SinT(SudutYBeca(I))))
+                Beca(I).SetPosition(PosisiAwal.x - (7 * Math.SinT(SudutYBeca(I))), 5, PosisiAwal.z - (7 * Math.CosT(SudutYBeca(I))))
                 SpeedBeca(I) = 0
                 BecaAnimasi(I) = "Static"
                 Beca(I).SetAnimationByName("Static")
@@ -109,7 +109,7 @@ Partial Module modEnemy
             LanggarBeca(I) = Enemy_Level2_Coliding(I, PosisiAwal, PosisiAkhir, SudutYBeca(I))
 
             If LanggarBeca(I) = True Then
-                Beca(I).SetPosition(PosisiAwal.x - (7 * Math.CosT(SudutYBeca(I))), 161, PosisiAwal.z - (7 * Math.SinT(SudutYBeca(I))))
+                Beca(I).SetPosition(PosisiAwal.x - (7 * Math.SinT(SudutYBeca(I))), 161, PosisiAwal.z - (7 * Math.CosT(SudutYBeca(I))))
                 SpeedBeca(I) = 0
                 BecaAnimasi(I) = "Static"
                 Beca(I).SetAnimationByName("Static")
@@ -152,7 +152,7 @@ Partial Module modEnemy
             LanggarBeca(I) = Enemy_Level3_Coliding(I, PosisiAwal, PosisiAkhir, SudutYBeca(I))
 
             If LanggarBeca(I) = True Then
-                Beca(I).SetPosition(PosisiAwal.x - (7 * Math.CosT(SudutYBeca(I))), -76, PosisiAwal.z - (7 * Math.SinT(SudutYBeca(I))))
+                Beca(I).SetPosition(PosisiAwal.x - (7 * Math.SinT(SudutYBeca(I))), -76, PosisiAwal.z - (7 * Math.CosT(SudutYBeca(I))))
                 SpeedBeca(I) = 0
                 BecaAnimasi(I) = "Static"
                 Beca(I).SetAnimationByName("Static")
@@ -228,7 +228,7 @@ Partial Module modEnemy
             LanggarBeca(I) = Enemy_Level4_Coliding(I, PosisiAwal, PosisiAkhir, SudutYBeca(I))
 
             If LanggarBeca(I) = True Then
-                Beca(I).SetPosition(PosisiAwal.x - (7 * Math.CosT(SudutYBeca(I))), -2, PosisiAwal.z - (7 * Math.SinT(SudutYBeca(I))))
+                Beca(I).SetPosition(PosisiAwal.x - (7 * Math.SinT(SudutYBeca(I))), -2, PosisiAwal.z - (7 * Math.CosT(SudutYBeca(I))))
                 SpeedBeca(I) = 0
                 BecaAnimasi(I) = "Static"
                 Beca(I).SetAnimationByName("Static")
