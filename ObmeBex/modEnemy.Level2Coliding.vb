@@ -51,7 +51,7 @@ Partial Module modEnemy
         End If
         ' SudutKanan Gunakan 4
 
-        SudutKiri = SudutYBeca + 90
+        SudutKiri = SudutYBeca - 90
         If SudutKiri > 180 Then
             SudutKiri = SudutKiri - 360
         ElseIf SudutKiri < -180 Then
