@@ -34,8 +34,9 @@ Partial Module modEnemy
             SudutBeca2 = SudutBeca2 + 360
         End If
 
-        ' AM is never assigned, so it is 0 here and this segment is the path shifted 50 units
-        ' along SinT(0), CosT(0).
+        ' AM is the rickshaw heading, so this segment is the path shifted 50 units
+        ' along SinT(AM), CosT(AM).
+        AM = SudutYBeca
         OffsetTitik1.X = PosisiAwal.X + 50 * Math.SinT(AM)
         OffsetTitik1.Y = PosisiAwal.Y
         OffsetTitik1.Z = PosisiAwal.Z + 50 * Math.CosT(AM)
