@@ -22,6 +22,7 @@ Partial Module modEnemy
 
         ' Each probe is a segment from a point near PosisiAwal to one near PosisiAkhir, raised 10
         ' units. This one is shifted 25 units along angle A.
+        A = SudutYBeca
         KiriJauh.x = PosisiAwal.x + (25 * Math.SinT(A))
         KiriJauh.y = PosisiAwal.y + 10
         KiriJauh.z = PosisiAwal.z + (25 * Math.CosT(A))
