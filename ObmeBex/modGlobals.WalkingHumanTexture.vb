@@ -322,7 +322,7 @@ Partial Module modGlobals
         ' Walk is indexed 1 to 5, one entry per pedestrian. The loop resets all five before any
         ' texture lookup below reads them.
         For I = 1 To 5
-            Walk(I) = 1
+            Walk(I) = 5
         Next I
         ' Each key is the prefix plus Walk(n) converted to text, so the result must match one of
         ' the key strings registered above exactly.
