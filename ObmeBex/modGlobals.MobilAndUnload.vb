@@ -218,7 +218,7 @@ Partial Module modGlobals
 				' Berikan tekstur
 				Car(I).SetTexture(Glob.GetTex("Volvo" & JenisWarna), 2)
 				Car(I).EnableSphereMapping(True, 0, 1)
-				Car(I).EnableSphereMapping(True, 0, 5)
+				Car(I).EnableSphereMapping(True, 0, 3)
 				
 				
 				' Jika car1 adalah mobil Voyager
