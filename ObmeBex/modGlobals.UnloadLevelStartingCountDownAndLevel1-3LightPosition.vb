@@ -408,15 +408,15 @@ Partial Module modGlobals
             ElseIf Yr < -180 Then
                 Yr = Yr + 360
             End If
-            ' In level 1, light 1 is 10 units above the opponent and light 2 sits at the
-            ' opponent's position itself.
-            EnemyLightPosition(I, 1).x = PosisiEnemy(I).x
+            ' In level 1, the opponent lights sit 50 units either side of the opponent along its
+            ' heading and 10 units up, as in the other levels.
+            EnemyLightPosition(I, 1).x = PosisiEnemy(I).x - 50 * Math.SinT(Yr)
             EnemyLightPosition(I, 1).y = PosisiEnemy(I).y + 10
-            EnemyLightPosition(I, 1).z = PosisiEnemy(I).z
+            EnemyLightPosition(I, 1).z = PosisiEnemy(I).z - 50 * Math.CosT(Yr)
 
-            EnemyLightPosition(I, 2).x = PosisiEnemy(I).x
-            EnemyLightPosition(I, 2).y = PosisiEnemy(I).y
-            EnemyLightPosition(I, 2).z = PosisiEnemy(I).z
+            EnemyLightPosition(I, 2).x = PosisiEnemy(I).x + 50 * Math.SinT(Yr)
+            EnemyLightPosition(I, 2).y = PosisiEnemy(I).y + 10
+            EnemyLightPosition(I, 2).z = PosisiEnemy(I).z + 50 * Math.CosT(Yr)
             ' Both lamps of each opponent are pushed to the light engine after their positions are
             ' set.
             For J As Integer = 1 To 2
