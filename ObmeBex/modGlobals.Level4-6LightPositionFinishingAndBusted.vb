@@ -262,6 +262,7 @@ Partial Module modGlobals
                 ' The race is lost only when both players are caught. Otherwise the caught player
                 ' is removed and the other one keeps racing.
                 BustedHero1 = True
+                FinishingTime = 0
                 If BustedHero2 Then
                     FinishingTime = 0
                     Global_Lossing()
@@ -304,6 +305,7 @@ Partial Module modGlobals
                 ' Mirror of the player 1 branch. The loss happens only when player 1 has already
                 ' been caught.
                 BustedHero2 = True
+                FinishingTime = 0
                 If BustedHero1 Then
                     FinishingTime = 0
                     Global_Lossing()
