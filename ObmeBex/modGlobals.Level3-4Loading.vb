@@ -245,7 +245,7 @@ Partial Module modGlobals
 
         SHuman02 = Scene.CreateMeshBuilder("")
         SHuman02.Load3DSMesh("SHuman02.3ds", True, True, False, True, False)
-        SHuman01.Optimize()
+        SHuman02.Optimize()
         SHuman02.SetPosition(-10, 15, 0)
 
         SHuman03 = Scene.CreateMeshBuilder("")
