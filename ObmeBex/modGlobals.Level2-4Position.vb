@@ -107,7 +107,7 @@ Partial Module modGlobals
         Next I
         For I = 16 To 30
             '  SETELAH KOORDINAT AWAL, MAKA SETIAP BAJAJ AKAN BERJARAK 30 KOORDINAT
-            Bajaj(I).SetPosition(Level2Koordinat(6, ((I - 15) * 30) - 3).x, 165, Level2Koordinat(4, ((I - 15) * 30) - 3).z)
+            Bajaj(I).SetPosition(Level2Koordinat(4, ((I - 15) * 30) - 3).x, 165, Level2Koordinat(4, ((I - 15) * 30) - 3).z)
             KoordinatBajajKe(I) = ((I - 15) * 30) - 3
         Next I
 
@@ -227,7 +227,7 @@ Partial Module modGlobals
         Next I
         For I = 26 To 50
             '  SETELAH KOORDINAT AWAL, MAKA SETIAP BAJAJ AKAN BERJARAK 30 KOORDINAT
-            Bajaj(I).SetPosition(Level3Koordinat(6, ((I - 25) * 30) - 3).x, -73, Level3Koordinat(4, ((I - 25) * 30) - 3).z)
+            Bajaj(I).SetPosition(Level3Koordinat(4, ((I - 25) * 30) - 3).x, -73, Level3Koordinat(4, ((I - 25) * 30) - 3).z)
             KoordinatBajajKe(I) = ((I - 25) * 30) - 3
         Next I
 
@@ -283,6 +283,7 @@ Partial Module modGlobals
         TV.ExtractFromPAK("ldepan.jpg", "ldepan.jpg", True)
         TV.ExtractFromPAK("sepatu.jpg", "sepatu.jpg", True)
         TV.ExtractFromPAK("tangki.jpg", "tangki.jpg", True)
+        TV.ExtractFromPAK("HBike01.X", "HBike01.X", True)
 
         Hero(1).Load("HBike01.X", "Hero01", False, True)
         Hero(1).SetPosition(-1840, -2, -948)

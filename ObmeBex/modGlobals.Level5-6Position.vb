@@ -27,6 +27,7 @@ Partial Module modGlobals
         TV.ExtractFromPAK("tangki.jpg", "tangki.jpg")
         TV.ExtractFromPAK("body02.jpg", "body02.jpg")
         TV.ExtractFromPAK("body03.jpg", "body03.jpg")
+        TV.ExtractFromPAK("HBike02.X", "HBike02.X")
         Hero(1).Load("HBike02.X", "Hero01")
         ' Hero 2 starts 55 units along X from here (-9946) at the same Z, and Beca(2) uses Hero
         ' 2's X, 80 units further along Z.
@@ -193,6 +194,7 @@ Partial Module modGlobals
         TV.ExtractFromPAK("body02.jpg", "body02.jpg")
         TV.ExtractFromPAK("body.jpg", "body.jpg")
         TV.ExtractFromPAK("hbaju02.jpg", "hbaju02.jpg")
+        TV.ExtractFromPAK("hbike03.X", "hbike03.X")
         Hero(1).Load("hbike03.X", "Hero01")
         ' Hero 2 starts 50 units to the other side along X (-11580). Cars and trains sit 10 units
         ' above the riders' -83.
