@@ -138,7 +138,7 @@ Partial Module modGlobals
         For I = 16 To 30
             ' (I-15)*30-3 gives 27 for I=16 and 447 for I=30, so the table rows used here must
             ' reach index 447.
-            Bajaj(I).SetPosition(Level2Koordinat(6, ((I - 15) * 30 - 3)).x, 165, Level2Koordinat(4, ((I - 15) * 30 - 3)).z)
+            Bajaj(I).SetPosition(Level2Koordinat(4, ((I - 15) * 30 - 3)).x, 165, Level2Koordinat(4, ((I - 15) * 30 - 3)).z)
             KoordinatBajajKe(I) = ((I - 15) * 30 - 3)
         Next
         '------------------------------------ Bajaj Jalur_1 (Lurus) --------------------------------------------
@@ -293,7 +293,7 @@ Partial Module modGlobals
 
         For I = 26 To 50
             ' (I-25)*30-3 runs from 27 to 747, so the table rows used here must reach index 747.
-            Bajaj(I).SetPosition(Level3Koordinat(6, ((I - 25) * 30 - 3)).x, -73, Level3Koordinat(4, ((I - 25) * 30 - 3)).z)
+            Bajaj(I).SetPosition(Level3Koordinat(4, ((I - 25) * 30 - 3)).x, -73, Level3Koordinat(4, ((I - 25) * 30 - 3)).z)
             KoordinatBajajKe(I) = ((I - 25) * 30 - 3)
         Next
         '------------------------------------ Bajaj Jalur_1 (Lurus) --------------------------------------------
