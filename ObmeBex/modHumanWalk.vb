@@ -477,7 +477,7 @@ Module modHumanWalk
                 End If
                 HumanWalking05.SetTexture(Glob.GetTex("S5Walk" & Walk(5)))
             ElseIf Walk(5) >= 351 And Walk(5) < 400 Then
-                HumanWalking05.SetPosition(PosisiHumanWalking05.x, 4, PosisiHumanWalking05.z)
+                HumanWalking05.SetPosition(PosisiHumanWalking05.x, 6, PosisiHumanWalking05.z)
                 HumanWalking05.SetTexture(Glob.GetTex("S5Walk5"))
             End If
         End If
@@ -885,7 +885,7 @@ Module modHumanWalk
                 End If
                 HumanWalking05.SetTexture(Glob.GetTex("S5Walk" & Walk(5)))
             ElseIf Walk(5) >= 351 And Walk(5) < 400 Then
-                HumanWalking05.SetPosition(PosisiHumanWalking05.x, 4, PosisiHumanWalking05.z)
+                HumanWalking05.SetPosition(PosisiHumanWalking05.x, 6, PosisiHumanWalking05.z)
                 HumanWalking05.SetTexture(Glob.GetTex("S5Walk5"))
             End If
         End If
