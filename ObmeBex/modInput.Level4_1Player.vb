@@ -151,12 +151,11 @@ Partial Module modInput
                         Hero(1).PlayAnimation(30)
                         HeroAnimasi(1) = "KaL"
 
-                        If HeroAnimasi(1) = "KaL" And Hero(1).IsAnimationFinished = True Then
-                            Hero(1).SetAnimationLoop(False)
-                            Hero(1).SetAnimationByName("Static")
-                            Hero(1).PlayAnimation(10)
-                            HeroAnimasi(1) = "Static"
-                        End If
+                    ElseIf HeroAnimasi(1) = "KaL" And Hero(1).IsAnimationFinished = True Then
+                        Hero(1).SetAnimationLoop(False)
+                        Hero(1).SetAnimationByName("Static")
+                        Hero(1).PlayAnimation(10)
+                        HeroAnimasi(1) = "Static"
 
                     End If
 
@@ -182,12 +181,11 @@ Partial Module modInput
                         Hero(1).PlayAnimation(30)
                         HeroAnimasi(1) = "KiL"
 
-                        If HeroAnimasi(1) = "KiL" And Hero(1).IsAnimationFinished = True Then
-                            Hero(1).SetAnimationLoop(False)
-                            Hero(1).SetAnimationByName("Static")
-                            Hero(1).PlayAnimation(10)
-                            HeroAnimasi(1) = "Static"
-                        End If
+                    ElseIf HeroAnimasi(1) = "KiL" And Hero(1).IsAnimationFinished = True Then
+                        Hero(1).SetAnimationLoop(False)
+                        Hero(1).SetAnimationByName("Static")
+                        Hero(1).PlayAnimation(10)
+                        HeroAnimasi(1) = "Static"
 
                     End If
 

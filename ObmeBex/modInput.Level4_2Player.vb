@@ -149,12 +149,11 @@ Partial Module modInput
                         CType(Hero(2), _TVActor2).SetAnimationByName("KiL")
                         CType(Hero(2), _TVActor2).PlayAnimation(30)
                         HeroAnimasi(2) = "KiL"
-                        If HeroAnimasi(2) = "KiL" And CType(Hero(2), _TVActor2).IsAnimationFinished = True Then
-                            CType(Hero(2), _TVActor2).SetAnimationLoop(False)
-                            CType(Hero(2), _TVActor2).SetAnimationByName("Static")
-                            CType(Hero(2), _TVActor2).PlayAnimation(10)
-                            HeroAnimasi(2) = "Static"
-                        End If
+                    ElseIf HeroAnimasi(2) = "KiL" And CType(Hero(2), _TVActor2).IsAnimationFinished = True Then
+                        CType(Hero(2), _TVActor2).SetAnimationLoop(False)
+                        CType(Hero(2), _TVActor2).SetAnimationByName("Static")
+                        CType(Hero(2), _TVActor2).PlayAnimation(10)
+                        HeroAnimasi(2) = "Static"
                     End If
                 End If
             End If
@@ -214,12 +213,11 @@ Partial Module modInput
                         CType(Hero(1), _TVActor2).SetAnimationByName("KaL")
                         CType(Hero(1), _TVActor2).PlayAnimation(30)
                         HeroAnimasi(1) = "KaL"
-                        If HeroAnimasi(1) = "KaL" And CType(Hero(1), _TVActor2).IsAnimationFinished = True Then
-                            CType(Hero(1), _TVActor2).SetAnimationLoop(False)
-                            CType(Hero(1), _TVActor2).SetAnimationByName("Static")
-                            CType(Hero(1), _TVActor2).PlayAnimation(10)
-                            HeroAnimasi(1) = "Static"
-                        End If
+                    ElseIf HeroAnimasi(1) = "KaL" And CType(Hero(1), _TVActor2).IsAnimationFinished = True Then
+                        CType(Hero(1), _TVActor2).SetAnimationLoop(False)
+                        CType(Hero(1), _TVActor2).SetAnimationByName("Static")
+                        CType(Hero(1), _TVActor2).PlayAnimation(10)
+                        HeroAnimasi(1) = "Static"
                     End If
                 End If
             End If
@@ -237,12 +235,11 @@ Partial Module modInput
                         CType(Hero(1), _TVActor2).SetAnimationByName("KiL")
                         CType(Hero(1), _TVActor2).PlayAnimation(30)
                         HeroAnimasi(1) = "KiL"
-                        If HeroAnimasi(1) = "KiL" And CType(Hero(1), _TVActor2).IsAnimationFinished = True Then
-                            CType(Hero(1), _TVActor2).SetAnimationLoop(False)
-                            CType(Hero(1), _TVActor2).SetAnimationByName("Static")
-                            CType(Hero(1), _TVActor2).PlayAnimation(10)
-                            HeroAnimasi(1) = "Static"
-                        End If
+                    ElseIf HeroAnimasi(1) = "KiL" And CType(Hero(1), _TVActor2).IsAnimationFinished = True Then
+                        CType(Hero(1), _TVActor2).SetAnimationLoop(False)
+                        CType(Hero(1), _TVActor2).SetAnimationByName("Static")
+                        CType(Hero(1), _TVActor2).PlayAnimation(10)
+                        HeroAnimasi(1) = "Static"
                     End If
                 End If
             End If

@@ -143,12 +143,11 @@ Partial Module modInput
                     Hero(2).PlayAnimation(30)
                     HeroAnimasi(2) = "KaL"
 
-                    If HeroAnimasi(2) = "KaL" And Hero(2).IsAnimationFinished = True Then
-                        Hero(2).SetAnimationLoop(False)
-                        Hero(2).SetAnimationByName("Static")
-                        Hero(2).PlayAnimation(10)
-                        HeroAnimasi(2) = "Static"
-                    End If
+                ElseIf HeroAnimasi(2) = "KaL" And Hero(2).IsAnimationFinished = True Then
+                    Hero(2).SetAnimationLoop(False)
+                    Hero(2).SetAnimationByName("Static")
+                    Hero(2).PlayAnimation(10)
+                    HeroAnimasi(2) = "Static"
                 End If
             End If
         End If
@@ -169,12 +168,11 @@ Partial Module modInput
                     Hero(2).PlayAnimation(30)
                     HeroAnimasi(2) = "KiL"
 
-                    If HeroAnimasi(2) = "KiL" And Hero(2).IsAnimationFinished = True Then
-                        Hero(2).SetAnimationLoop(False)
-                        Hero(2).SetAnimationByName("Static")
-                        Hero(2).PlayAnimation(10)
-                        HeroAnimasi(2) = "Static"
-                    End If
+                ElseIf HeroAnimasi(2) = "KiL" And Hero(2).IsAnimationFinished = True Then
+                    Hero(2).SetAnimationLoop(False)
+                    Hero(2).SetAnimationByName("Static")
+                    Hero(2).PlayAnimation(10)
+                    HeroAnimasi(2) = "Static"
                 End If
             End If
         End If
@@ -250,12 +248,11 @@ Partial Module modInput
                     Hero(1).PlayAnimation(30)
                     HeroAnimasi(1) = "KaL"
 
-                    If HeroAnimasi(1) = "KaL" And Hero(1).IsAnimationFinished = True Then
-                        Hero(1).SetAnimationLoop(False)
-                        Hero(1).SetAnimationByName("Static")
-                        Hero(1).PlayAnimation(10)
-                        HeroAnimasi(1) = "Static"
-                    End If
+                ElseIf HeroAnimasi(1) = "KaL" And Hero(1).IsAnimationFinished = True Then
+                    Hero(1).SetAnimationLoop(False)
+                    Hero(1).SetAnimationByName("Static")
+                    Hero(1).PlayAnimation(10)
+                    HeroAnimasi(1) = "Static"
                 End If
             End If
         End If
@@ -276,12 +273,11 @@ Partial Module modInput
                     Hero(1).PlayAnimation(30)
                     HeroAnimasi(1) = "KiL"
 
-                    If HeroAnimasi(1) = "KiL" And Hero(1).IsAnimationFinished = True Then
-                        Hero(1).SetAnimationLoop(False)
-                        Hero(1).SetAnimationByName("Static")
-                        Hero(1).PlayAnimation(10)
-                        HeroAnimasi(1) = "Static"
-                    End If
+                ElseIf HeroAnimasi(1) = "KiL" And Hero(1).IsAnimationFinished = True Then
+                    Hero(1).SetAnimationLoop(False)
+                    Hero(1).SetAnimationByName("Static")
+                    Hero(1).PlayAnimation(10)
+                    HeroAnimasi(1) = "Static"
                 End If
             End If
         End If

@@ -111,12 +111,11 @@ Partial Module modInput
                         Hero(1).PlayAnimation(30)
                         HeroAnimasi(1) = "KaL"
 
-                        If HeroAnimasi(1) = "KaL" And Hero(1).IsAnimationFinished Then
-                            Hero(1).SetAnimationLoop(0)
-                            Hero(1).SetAnimationByName("Static")
-                            Hero(1).PlayAnimation(10)
-                            HeroAnimasi(1) = "Static"
-                        End If
+                    ElseIf HeroAnimasi(1) = "KaL" And Hero(1).IsAnimationFinished Then
+                        Hero(1).SetAnimationLoop(0)
+                        Hero(1).SetAnimationByName("Static")
+                        Hero(1).PlayAnimation(10)
+                        HeroAnimasi(1) = "Static"
                     End If
                 End If
             End If
@@ -137,12 +136,11 @@ Partial Module modInput
                         Hero(1).PlayAnimation(30)
                         HeroAnimasi(1) = "KiL"
 
-                        If HeroAnimasi(1) = "KiL" And Hero(1).IsAnimationFinished Then
-                            Hero(1).SetAnimationLoop(0)
-                            Hero(1).SetAnimationByName("Static")
-                            Hero(1).PlayAnimation(10)
-                            HeroAnimasi(1) = "Static"
-                        End If
+                    ElseIf HeroAnimasi(1) = "KiL" And Hero(1).IsAnimationFinished Then
+                        Hero(1).SetAnimationLoop(0)
+                        Hero(1).SetAnimationByName("Static")
+                        Hero(1).PlayAnimation(10)
+                        HeroAnimasi(1) = "Static"
                     End If
                 End If
             End If
