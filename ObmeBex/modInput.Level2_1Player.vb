@@ -171,35 +171,35 @@ Partial Module modInput
             ' Every seated passenger goes to the same heading-rotated seat offset. At SudutY 0
             ' that offset is x+5, z+10, four units up.
             If AdaPenumpang(1, 1) = True Then
-                    Penumpang01(1).SetPosition(PosisiHero(1).x + 5 * Math.CosT(SudutY(1)) + 15 * Math.SinT(SudutY(1)), PosisiHero(1).y + 4, PosisiHero(1).z + 10 * Math.CosT(SudutY(1)) - 5 * Math.SinT(SudutY(1)))
+                    Penumpang01(1).SetPosition(PosisiHero(1).x + 5 * Math.CosT(SudutY(1)) + 10 * Math.SinT(SudutY(1)), PosisiHero(1).y + 4, PosisiHero(1).z + 10 * Math.CosT(SudutY(1)) - 5 * Math.SinT(SudutY(1)))
                     Penumpang01(1).SetRotation(0, SudutY(1), 0)
             End If
             If AdaPenumpang(1, 2) = True Then
-                    Penumpang02(1).SetPosition(PosisiHero(1).x + 5 * Math.CosT(SudutY(1)) + 15 * Math.SinT(SudutY(1)), PosisiHero(1).y + 4, PosisiHero(1).z + 10 * Math.CosT(SudutY(1)) - 5 * Math.SinT(SudutY(1)))
+                    Penumpang02(1).SetPosition(PosisiHero(1).x + 5 * Math.CosT(SudutY(1)) + 10 * Math.SinT(SudutY(1)), PosisiHero(1).y + 4, PosisiHero(1).z + 10 * Math.CosT(SudutY(1)) - 5 * Math.SinT(SudutY(1)))
                     Penumpang02(1).SetRotation(0, SudutY(1), 0)
             End If
             If AdaPenumpang(1, 3) = True Then
-                    Penumpang03(1).SetPosition(PosisiHero(1).x + 5 * Math.CosT(SudutY(1)) + 15 * Math.SinT(SudutY(1)), PosisiHero(1).y + 4, PosisiHero(1).z + 10 * Math.CosT(SudutY(1)) - 5 * Math.SinT(SudutY(1)))
+                    Penumpang03(1).SetPosition(PosisiHero(1).x + 5 * Math.CosT(SudutY(1)) + 10 * Math.SinT(SudutY(1)), PosisiHero(1).y + 4, PosisiHero(1).z + 10 * Math.CosT(SudutY(1)) - 5 * Math.SinT(SudutY(1)))
                     Penumpang03(1).SetRotation(0, SudutY(1), 0)
             End If
             If AdaPenumpang(1, 4) = True Then
-                    Penumpang04(1).SetPosition(PosisiHero(1).x + 5 * Math.CosT(SudutY(1)) + 15 * Math.SinT(SudutY(1)), PosisiHero(1).y + 4, PosisiHero(1).z + 10 * Math.CosT(SudutY(1)) - 5 * Math.SinT(SudutY(1)))
+                    Penumpang04(1).SetPosition(PosisiHero(1).x + 5 * Math.CosT(SudutY(1)) + 10 * Math.SinT(SudutY(1)), PosisiHero(1).y + 4, PosisiHero(1).z + 10 * Math.CosT(SudutY(1)) - 5 * Math.SinT(SudutY(1)))
                     Penumpang04(1).SetRotation(0, SudutY(1), 0)
             End If
             If AdaPenumpang(1, 5) = True Then
-                Penumpang05(1).SetPosition(PosisiHero(1).x + 5 * Math.CosT(SudutY(1)) + 15 * Math.SinT(SudutY(1)), PosisiHero(1).y + 4, PosisiHero(1).z + 10 * Math.CosT(SudutY(1)) - 5 * Math.SinT(SudutY(1)))
+                Penumpang05(1).SetPosition(PosisiHero(1).x + 5 * Math.CosT(SudutY(1)) + 10 * Math.SinT(SudutY(1)), PosisiHero(1).y + 4, PosisiHero(1).z + 10 * Math.CosT(SudutY(1)) - 5 * Math.SinT(SudutY(1)))
                 Penumpang05(1).SetRotation(0, SudutY(1), 0)
             End If
             If AdaPenumpang(1, 6) = True Then
-                Penumpang06(1).SetPosition(PosisiHero(1).x + 5 * Math.CosT(SudutY(1)) + 15 * Math.SinT(SudutY(1)), PosisiHero(1).y + 4, PosisiHero(1).z + 10 * Math.CosT(SudutY(1)) - 5 * Math.SinT(SudutY(1)))
+                Penumpang06(1).SetPosition(PosisiHero(1).x + 5 * Math.CosT(SudutY(1)) + 10 * Math.SinT(SudutY(1)), PosisiHero(1).y + 4, PosisiHero(1).z + 10 * Math.CosT(SudutY(1)) - 5 * Math.SinT(SudutY(1)))
                 Penumpang06(1).SetRotation(0, SudutY(1), 0)
             End If
             If AdaPenumpang(1, 7) = True Then
-                Penumpang07(1).SetPosition(PosisiHero(1).x + 5 * Math.CosT(SudutY(1)) + 15 * Math.SinT(SudutY(1)), PosisiHero(1).y + 4, PosisiHero(1).z + 10 * Math.CosT(SudutY(1)) - 5 * Math.SinT(SudutY(1)))
+                Penumpang07(1).SetPosition(PosisiHero(1).x + 5 * Math.CosT(SudutY(1)) + 10 * Math.SinT(SudutY(1)), PosisiHero(1).y + 4, PosisiHero(1).z + 10 * Math.CosT(SudutY(1)) - 5 * Math.SinT(SudutY(1)))
                 Penumpang07(1).SetRotation(0, SudutY(1), 0)
             End If
             If AdaPenumpang(1, 8) = True Then
-                Penumpang08(1).SetPosition(PosisiHero(1).x + 5 * Math.CosT(SudutY(1)) + 15 * Math.SinT(SudutY(1)), PosisiHero(1).y + 4, PosisiHero(1).z + 10 * Math.CosT(SudutY(1)) - 5 * Math.SinT(SudutY(1)))
+                Penumpang08(1).SetPosition(PosisiHero(1).x + 5 * Math.CosT(SudutY(1)) + 10 * Math.SinT(SudutY(1)), PosisiHero(1).y + 4, PosisiHero(1).z + 10 * Math.CosT(SudutY(1)) - 5 * Math.SinT(SudutY(1)))
                 Penumpang08(1).SetRotation(0, SudutY(1), 0)
             End If
 
