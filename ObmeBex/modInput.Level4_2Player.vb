@@ -126,12 +126,11 @@ Partial Module modInput
                         CType(Hero(2), _TVActor2).SetAnimationByName("KaL")
                         CType(Hero(2), _TVActor2).PlayAnimation(30)
                         HeroAnimasi(2) = "KaL"
-                        If HeroAnimasi(2) = "KaL" And CType(Hero(2), _TVActor2).IsAnimationFinished = True Then
-                            CType(Hero(2), _TVActor2).SetAnimationLoop(False)
-                            CType(Hero(2), _TVActor2).SetAnimationByName("Static")
-                            CType(Hero(2), _TVActor2).PlayAnimation(10)
-                            HeroAnimasi(2) = "Static"
-                        End If
+                    ElseIf HeroAnimasi(2) = "KaL" And CType(Hero(2), _TVActor2).IsAnimationFinished = True Then
+                        CType(Hero(2), _TVActor2).SetAnimationLoop(False)
+                        CType(Hero(2), _TVActor2).SetAnimationByName("Static")
+                        CType(Hero(2), _TVActor2).PlayAnimation(10)
+                        HeroAnimasi(2) = "Static"
                     End If
                 End If
             End If
@@ -176,7 +175,7 @@ Partial Module modInput
                     CType(Hero(1), _TVActor2).SetAnimationByName("Mulai")
                     CType(Hero(1), _TVActor2).PlayAnimation(10)
                     HeroAnimasi(1) = "Mulai"
-                ElseIf Speed(1) > 0 And CType(Hero(1), _TVActor2).IsAnimationFinished = True Then
+                ElseIf Speed(1) > 0 And CType(Hero(1), _TVActor2).IsAnimationFinished = True And Input.IsKeyPressed(CONST_TV_KEY.TV_KEY_LEFT) = False And Input.IsKeyPressed(CONST_TV_KEY.TV_KEY_RIGHT) = False Then
                     CType(Hero(1), _TVActor2).SetAnimationByName("Static")
                     HeroAnimasi(1) = "Static"
                 End If
