@@ -79,7 +79,7 @@ Partial Module modInput
                     Hero(1).PlayAnimation(10)
                     Hero(1).SetAnimationLoop(False)
                     HeroAnimasi(1) = "Mulai"
-                ElseIf Speed(1) > 0 And Hero(1).IsAnimationFinished = True Then
+                ElseIf Speed(1) > 0 And Hero(1).IsAnimationFinished = True And Not Input.IsKeyPressed(CONST_TV_KEY.TV_KEY_LEFT) And Not Input.IsKeyPressed(CONST_TV_KEY.TV_KEY_RIGHT) Then
                     Hero(1).SetAnimationByName("Static")
                     HeroAnimasi(1) = "Static"
                 End If

@@ -67,7 +67,7 @@ Partial Module modInput
                 Hero(1).PlayAnimation(1)
                 Hero(1).SetAnimationLoop(False)
                 HeroAnimasi(1) = "Mulai"
-            ElseIf Speed(1) > 0 And Hero(1).IsAnimationFinished() Then
+            ElseIf Speed(1) > 0 And Hero(1).IsAnimationFinished() And Not Input.IsKeyPressed(CONST_TV_KEY.TV_KEY_LEFT) And Not Input.IsKeyPressed(CONST_TV_KEY.TV_KEY_RIGHT) Then
                 Hero(1).SetAnimationByName("Static")
                 HeroAnimasi(1) = "Static"
             End If

@@ -195,7 +195,7 @@ Partial Module modInput
                 Hero(1).SetAnimationByName("Mulai")
                 Hero(1).PlayAnimation(10.0#)
                 HeroAnimasi(1) = "Mulai"
-            ElseIf Speed(1) > 0 And Hero(1).IsAnimationFinished() Then
+            ElseIf Speed(1) > 0 And Hero(1).IsAnimationFinished() = True And Input.IsKeyPressed(CONST_TV_KEY.TV_KEY_LEFT) = False And Input.IsKeyPressed(CONST_TV_KEY.TV_KEY_RIGHT) = False Then
                 Hero(1).SetAnimationByName("Static")
                 HeroAnimasi(1) = "Static"
             End If
