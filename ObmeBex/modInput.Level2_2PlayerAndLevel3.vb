@@ -233,35 +233,35 @@ Partial Module modInput
                 If AdaPenumpang(I, 1) Then
                     ' The local offset is turned by SudutY. At an angle of 0 the passenger sits at
                     ' x + 5, y + 4, z + 10 from the boat.
-                    Penumpang01(I).SetPosition(PosisiHero(I).x + 5 * Math.CosT(SudutY(I)) + 15 * Math.SinT(SudutY(I)), PosisiHero(I).y + 4, PosisiHero(I).z + 10 * Math.CosT(SudutY(I)) - 5 * Math.SinT(SudutY(I)))
+                    Penumpang01(I).SetPosition(PosisiHero(I).x + 5 * Math.CosT(SudutY(I)) + 10 * Math.SinT(SudutY(I)), PosisiHero(I).y + 4, PosisiHero(I).z + 10 * Math.CosT(SudutY(I)) - 5 * Math.SinT(SudutY(I)))
                     Penumpang01(I).SetRotation(0, SudutY(I), 0)
                 End If
                 If AdaPenumpang(I, 2) Then
-                    Penumpang02(I).SetPosition(PosisiHero(I).x + 5 * Math.CosT(SudutY(I)) + 15 * Math.SinT(SudutY(I)), PosisiHero(I).y + 4, PosisiHero(I).z + 10 * Math.CosT(SudutY(I)) - 5 * Math.SinT(SudutY(I)))
+                    Penumpang02(I).SetPosition(PosisiHero(I).x + 5 * Math.CosT(SudutY(I)) + 10 * Math.SinT(SudutY(I)), PosisiHero(I).y + 4, PosisiHero(I).z + 10 * Math.CosT(SudutY(I)) - 5 * Math.SinT(SudutY(I)))
                     Penumpang02(I).SetRotation(0, SudutY(I), 0)
                 End If
                 If AdaPenumpang(I, 3) Then
-                    Penumpang03(I).SetPosition(PosisiHero(I).x + 5 * Math.CosT(SudutY(I)) + 15 * Math.SinT(SudutY(I)), PosisiHero(I).y + 4, PosisiHero(I).z + 10 * Math.CosT(SudutY(I)) - 5 * Math.SinT(SudutY(I)))
+                    Penumpang03(I).SetPosition(PosisiHero(I).x + 5 * Math.CosT(SudutY(I)) + 10 * Math.SinT(SudutY(I)), PosisiHero(I).y + 4, PosisiHero(I).z + 10 * Math.CosT(SudutY(I)) - 5 * Math.SinT(SudutY(I)))
                     Penumpang03(I).SetRotation(0, SudutY(I), 0)
                 End If
                 If AdaPenumpang(I, 4) Then
-                    Penumpang04(I).SetPosition(PosisiHero(I).x + 5 * Math.CosT(SudutY(I)) + 15 * Math.SinT(SudutY(I)), PosisiHero(I).y + 4, PosisiHero(I).z + 10 * Math.CosT(SudutY(I)) - 5 * Math.SinT(SudutY(I)))
+                    Penumpang04(I).SetPosition(PosisiHero(I).x + 5 * Math.CosT(SudutY(I)) + 10 * Math.SinT(SudutY(I)), PosisiHero(I).y + 4, PosisiHero(I).z + 10 * Math.CosT(SudutY(I)) - 5 * Math.SinT(SudutY(I)))
                     Penumpang04(I).SetRotation(0, SudutY(I), 0)
                 End If
                 If AdaPenumpang(I, 5) Then
-                    Penumpang05(I).SetPosition(PosisiHero(I).x + 5 * Math.CosT(SudutY(I)) + 15 * Math.SinT(SudutY(I)), PosisiHero(I).y + 4, PosisiHero(I).z + 10 * Math.CosT(SudutY(I)) - 5 * Math.SinT(SudutY(I)))
+                    Penumpang05(I).SetPosition(PosisiHero(I).x + 5 * Math.CosT(SudutY(I)) + 10 * Math.SinT(SudutY(I)), PosisiHero(I).y + 4, PosisiHero(I).z + 10 * Math.CosT(SudutY(I)) - 5 * Math.SinT(SudutY(I)))
                     Penumpang05(I).SetRotation(0, SudutY(I), 0)
                 End If
                 If AdaPenumpang(I, 6) Then
-                    Penumpang06(I).SetPosition(PosisiHero(I).x + 5 * Math.CosT(SudutY(I)) + 15 * Math.SinT(SudutY(I)), PosisiHero(I).y + 4, PosisiHero(I).z + 10 * Math.CosT(SudutY(I)) - 5 * Math.SinT(SudutY(I)))
+                    Penumpang06(I).SetPosition(PosisiHero(I).x + 5 * Math.CosT(SudutY(I)) + 10 * Math.SinT(SudutY(I)), PosisiHero(I).y + 4, PosisiHero(I).z + 10 * Math.CosT(SudutY(I)) - 5 * Math.SinT(SudutY(I)))
                     Penumpang06(I).SetRotation(0, SudutY(I), 0)
                 End If
                 If AdaPenumpang(I, 7) Then
-                    Penumpang07(I).SetPosition(PosisiHero(I).x + 5 * Math.CosT(SudutY(I)) + 15 * Math.SinT(SudutY(I)), PosisiHero(I).y + 4, PosisiHero(I).z + 10 * Math.CosT(SudutY(I)) - 5 * Math.SinT(SudutY(I)))
+                    Penumpang07(I).SetPosition(PosisiHero(I).x + 5 * Math.CosT(SudutY(I)) + 10 * Math.SinT(SudutY(I)), PosisiHero(I).y + 4, PosisiHero(I).z + 10 * Math.CosT(SudutY(I)) - 5 * Math.SinT(SudutY(I)))
                     Penumpang07(I).SetRotation(0, SudutY(I), 0)
                 End If
                 If AdaPenumpang(I, 8) Then
-                    Penumpang08(I).SetPosition(PosisiHero(I).x + 5 * Math.CosT(SudutY(I)) + 15 * Math.SinT(SudutY(I)), PosisiHero(I).y + 4, PosisiHero(I).z + 10 * Math.CosT(SudutY(I)) - 5 * Math.SinT(SudutY(I)))
+                    Penumpang08(I).SetPosition(PosisiHero(I).x + 5 * Math.CosT(SudutY(I)) + 10 * Math.SinT(SudutY(I)), PosisiHero(I).y + 4, PosisiHero(I).z + 10 * Math.CosT(SudutY(I)) - 5 * Math.SinT(SudutY(I)))
                     Penumpang08(I).SetRotation(0, SudutY(I), 0)
                 End If
             Next I
