@@ -92,7 +92,7 @@ Partial Module modVehicle
             ' using the point just reached.
             Car(I).SetRotation(0, Math.Direction2Ang(Sasaran.x - Car(I).GetPosition.x, Sasaran.z - Car(I).GetPosition.z), 0)
             If Math.GetDistance2D(Car(I).GetPosition.x, Car(I).GetPosition.z, Hero(1).GetPosition.x, Hero(1).GetPosition.z) < 200 Then
-                If I = 90 Or I = 115 Or I = 135 Then
+                If I = 55 Or I = 90 Or I = 115 Or I = 135 Then
                     SFXSirine(1).SetPosition(Car(I).GetPosition.x, Car(I).GetPosition.y, Car(I).GetPosition.z)
                     SFXSirine(1).Volume = -10000 + Form1.SuaraBar.Value * 100
                     SFXSirine(1).Play()
@@ -104,7 +104,7 @@ Partial Module modVehicle
                 Global_Listener_1()
             End If
             If Math.GetDistance2D(Car(I).GetPosition.x, Car(I).GetPosition.z, Hero(2).GetPosition.x, Hero(2).GetPosition.z) < 200 Then
-                If I = 90 Or I = 115 Or I = 135 Then
+                If I = 55 Or I = 90 Or I = 115 Or I = 135 Then
                     SFXSirine(2).SetPosition(Car(I).GetPosition.x, Car(I).GetPosition.y, Car(I).GetPosition.z)
                     SFXSirine(2).Volume = -10000 + Form1.SuaraBar.Value * 100
                     SFXSirine(2).Play()
