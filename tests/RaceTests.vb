@@ -45,6 +45,24 @@ Public Class RaceTests
         Assert.True(Window.KecP1.Value < Fast * 100 / 12)
     End Sub
 
+    ''' <summary>In levels 4 to 6 the rider holds a lean while steering, and leans over when steered the other way.</summary>
+    <Fact>
+    Public Sub TheRiderHoldsALeanAndLeansOverToTheOtherSide()
+        For L As Integer = 4 To 6
+            For P As Integer = 1 To 2
+                Game.Begin(L, P)
+                TVInputEngineClass.Press(Keys.Up, True)
+                Game.Run(10)
+                Game.Hold(Keys.Right, 12)
+                Dim Rider = CType(Hero(1), TVActor2Class)
+                Assert.True(HeroAnimasi(1) = "LKi" And Rider.Frame > TVActor2Class.AnimationFrames, "Level " & L & ", " & P & " players: " & HeroAnimasi(1) & " at frame " & Rider.Frame)
+                Game.Hold(Keys.Left, 12)
+                TVInputEngineClass.Press(Keys.Up, False)
+                Assert.Equal("LKa", HeroAnimasi(1))
+            Next
+        Next
+    End Sub
+
     <Fact>
     Public Sub PauseStopsTheRaceAndResumes()
         Game.Begin(1)

@@ -64,11 +64,14 @@ Public Class OpponentTests
             Assert.True(JalurBeca(2) <> 3 And SpeedBeca(2) > 1, "Level " & L & ": lane " & JalurBeca(2) & ", speed " & SpeedBeca(2))
             Car(1).SetPosition(Was.x, Was.y, Was.z)
 
-            Dim Lane As Integer = JalurBeca(2)
+            Dim Lane As Integer = JalurBeca(2), Start As D3DVECTOR = Beca(2).GetPosition()
             JalurBeca(3) = Lane
             Game.PutAhead(Beca(3), Beca(2).GetPosition(), Heading(2), 5)
             Game.Run(1)
             Assert.True(Lane <> JalurBeca(2) And SpeedBeca(2) = 0, "Level " & L & ": lane " & JalurBeca(2) & ", speed " & SpeedBeca(2))
+            ' It is pushed 7 back against its heading.
+            Dim Back As D3DVECTOR = Beca(2).GetPosition()
+            Assert.True(Math.GetDistance2D(Back.x, Back.z, Start.x - 7 * Math.SinT(SudutYBeca(2)), Start.z - 7 * Math.CosT(SudutYBeca(2))) < 0.1, "Level " & L & ": pushed sideways")
         Next
     End Sub
 End Class
@@ -110,6 +113,10 @@ Public Class TrafficTests
             Game.PutAhead(Kereta(5), Hero(1).GetPosition(), SudutY(1), 5)
             Game.PutAhead(Kereta(10), Hero(2).GetPosition(), SudutY(2), 5)
             Assert.True(Game.RunUntil("Busted Player 2", 2) AndAlso Game.RunUntil("Running Level " & L, 70), "Level " & L & ": " & Status)
+            ' The second capture shows its message for its own 60 frames too.
+            Assert.True(Game.RunUntil("Busted Player 1", 2), "Level " & L & ": " & Status)
+            Game.Run(58)
+            Assert.True(LevelLoading And Status = "Busted Player 1", "Level " & L & ": " & Status)
             Assert.True(BackOnTheMenu(), "Level " & L & ": " & Status)
         Next
     End Sub
