@@ -81,7 +81,7 @@ Partial Module modEnemy
             ' never tests against itself.
             For k = 2 To 10
                 If (k <> I) And (JalurBeca(I) = JalurBeca(CInt(k))) Then
-                    If Beca(k).Collide(GarisPandangan2, GarisPandangan, CType(3, CONST_TV_TESTTYPE), 0) = True Then
+                    If Beca(k).Collide(GarisPandangan2, GarisPandangan, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING, 0) = True Then
                         ' Exit For limits each vehicle kind to one lane switch per call.
                         JalurBeca(I) = Jalur_Beca(JalurBeca(I), Kiri)
                         Exit For
@@ -96,7 +96,7 @@ Partial Module modEnemy
             ' lane. The loop bounds must stay within the sizes of these arrays.
             If (JalurBeca(I) = 1) Or (JalurBeca(I) = 6) Then
                 For k = 1 To 30
-                    If Bajaj(k).Collision(GarisPandangan2, GarisPandangan, CType(3, CONST_TV_TESTTYPE), 0) = True Then
+                    If Bajaj(k).Collision(GarisPandangan2, GarisPandangan, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING, 0) = True Then
                         JalurBeca(I) = Jalur_Beca(JalurBeca(I), Kiri)
                         Exit For
                     End If
@@ -107,7 +107,7 @@ Partial Module modEnemy
         If LanggarBeca(I) = False Then
             If (JalurBeca(I) = 2) Or (JalurBeca(I) = 5) Then
                 For k = 1 To 30
-                    If Kereta(k).Collision(GarisPandangan2, GarisPandangan, CType(3, CONST_TV_TESTTYPE), 0) = True Then
+                    If Kereta(k).Collision(GarisPandangan2, GarisPandangan, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING, 0) = True Then
                         JalurBeca(I) = Jalur_Beca(JalurBeca(I), Kiri)
                         Exit For
                     End If
@@ -118,7 +118,7 @@ Partial Module modEnemy
         If LanggarBeca(I) = False Then
             If (JalurBeca(I) = 3) Or (JalurBeca(I) = 4) Then
                 For k = 1 To 100
-                    If Car(k).Collision(GarisPandangan2, GarisPandangan, CType(3, CONST_TV_TESTTYPE), 0) = True Then
+                    If Car(k).Collision(GarisPandangan2, GarisPandangan, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING, 0) = True Then
                         JalurBeca(I) = Jalur_Beca(JalurBeca(I), Kiri)
                         Exit For
                     End If
@@ -130,7 +130,7 @@ Partial Module modEnemy
         ' rickshaw ends up in.
         If LanggarBeca(I) = False Then
             For k = 1 To 2
-                If Hero(k).Collide(GarisPandangan2, GarisPandangan, CType(3, CONST_TV_TESTTYPE), 0) = True Then
+                If Hero(k).Collide(GarisPandangan2, GarisPandangan, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING, 0) = True Then
                     JalurBeca(I) = Jalur_Beca(JalurBeca(I), Kiri)
                     Exit For
                 End If
@@ -201,7 +201,7 @@ Partial Module modEnemy
         If LanggarBeca(I) = False Then
             For k = 2 To 10
                 If (k <> I) And (JalurBeca(I) = JalurBeca(CInt(k))) Then
-                    If Beca(k).Collide(GarisPandangan2, GarisPandangan, CType(3, CONST_TV_TESTTYPE), 0) = True Then
+                    If Beca(k).Collide(GarisPandangan2, GarisPandangan, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING, 0) = True Then
                         JalurBeca(I) = Jalur_Beca(JalurBeca(I), Kiri)
                         Exit For
                     End If
@@ -212,7 +212,7 @@ Partial Module modEnemy
         If LanggarBeca(I) = False Then
             If (JalurBeca(I) = 1) Or (JalurBeca(I) = 6) Then
                 For k = 1 To 50
-                    If Bajaj(k).Collision(GarisPandangan2, GarisPandangan, CType(3, CONST_TV_TESTTYPE), 0) = True Then
+                    If Bajaj(k).Collision(GarisPandangan2, GarisPandangan, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING, 0) = True Then
                         JalurBeca(I) = Jalur_Beca(JalurBeca(I), Kiri)
                         Exit For
                     End If
@@ -223,7 +223,7 @@ Partial Module modEnemy
         If LanggarBeca(I) = False Then
             If (JalurBeca(I) = 2) Or (JalurBeca(I) = 5) Then
                 For k = 1 To 50
-                    If Kereta(k).Collision(GarisPandangan2, GarisPandangan, CType(3, CONST_TV_TESTTYPE), 0) = True Then
+                    If Kereta(k).Collision(GarisPandangan2, GarisPandangan, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING, 0) = True Then
                         JalurBeca(I) = Jalur_Beca(JalurBeca(I), Kiri)
                         Exit For
                     End If
@@ -234,7 +234,7 @@ Partial Module modEnemy
         If LanggarBeca(I) = False Then
             If (JalurBeca(I) = 3) Or (JalurBeca(I) = 4) Then
                 For k = 1 To 100
-                    If Car(k).Collision(GarisPandangan2, GarisPandangan, CType(3, CONST_TV_TESTTYPE), 0) = True Then
+                    If Car(k).Collision(GarisPandangan2, GarisPandangan, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING, 0) = True Then
                         JalurBeca(I) = Jalur_Beca(JalurBeca(I), Kiri)
                         Exit For
                     End If
@@ -244,7 +244,7 @@ Partial Module modEnemy
 
         If LanggarBeca(I) = False Then
             For k = 1 To 2
-                If Hero(k).Collide(GarisPandangan2, GarisPandangan, CType(3, CONST_TV_TESTTYPE), 0) = True Then
+                If Hero(k).Collide(GarisPandangan2, GarisPandangan, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING, 0) = True Then
                     JalurBeca(I) = Jalur_Beca(JalurBeca(I), Kiri)
                     Exit For
                 End If
@@ -312,7 +312,7 @@ Partial Module modEnemy
         If LanggarBeca(I) = False Then
             For k = 2 To 10
                 If (k <> I) And (JalurBeca(I) = JalurBeca(CInt(k))) Then
-                    If Beca(k).Collide(GarisPandangan2, GarisPandangan, CType(3, CONST_TV_TESTTYPE), 0) = True Then
+                    If Beca(k).Collide(GarisPandangan2, GarisPandangan, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING, 0) = True Then
                         JalurBeca(I) = Jalur_Beca(JalurBeca(I), Kiri)
                         Exit For
                     End If
@@ -323,7 +323,7 @@ Partial Module modEnemy
         If LanggarBeca(I) = False Then
             If (JalurBeca(I) = 1) Or (JalurBeca(I) = 6) Then
                 For k = 1 To 20
-                    If Bajaj(k).Collision(GarisPandangan2, GarisPandangan, CType(3, CONST_TV_TESTTYPE), 0) = True Then
+                    If Bajaj(k).Collision(GarisPandangan2, GarisPandangan, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING, 0) = True Then
                         JalurBeca(I) = Jalur_Beca(JalurBeca(I), Kiri)
                         Exit For
                     End If
@@ -334,7 +334,7 @@ Partial Module modEnemy
         If LanggarBeca(I) = False Then
             If (JalurBeca(I) = 2) Or (JalurBeca(I) = 5) Then
                 For k = 1 To 20
-                    If Kereta(k).Collision(GarisPandangan2, GarisPandangan, CType(3, CONST_TV_TESTTYPE), 0) = True Then
+                    If Kereta(k).Collision(GarisPandangan2, GarisPandangan, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING, 0) = True Then
                         JalurBeca(I) = Jalur_Beca(JalurBeca(I), Kiri)
                         Exit For
                     End If
@@ -345,7 +345,7 @@ Partial Module modEnemy
         If LanggarBeca(I) = False Then
             If (JalurBeca(I) = 3) Or (JalurBeca(I) = 4) Then
                 For k = 1 To 50
-                    If Car(k).Collision(GarisPandangan2, GarisPandangan, CType(3, CONST_TV_TESTTYPE), 0) = True Then
+                    If Car(k).Collision(GarisPandangan2, GarisPandangan, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING, 0) = True Then
                         JalurBeca(I) = Jalur_Beca(JalurBeca(I), Kiri)
                         Exit For
                     End If
@@ -355,7 +355,7 @@ Partial Module modEnemy
 
         If LanggarBeca(I) = False Then
             For k = 1 To 2
-                If Hero(k).Collide(GarisPandangan2, GarisPandangan, CType(3, CONST_TV_TESTTYPE), 0) = True Then
+                If Hero(k).Collide(GarisPandangan2, GarisPandangan, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING, 0) = True Then
                     JalurBeca(I) = Jalur_Beca(JalurBeca(I), Kiri)
                     Exit For
                 End If

@@ -51,7 +51,7 @@ Partial Module modEnemy
 
         ' Finish is tested before any crash return, so a rickshaw that crashes in this step is
         ' still marked as finished. PosisiFinish(I) is only ever set here, never cleared.
-        If Finish.Collision(BocorMobil2, BocorMobil, 3, 0) Or Finish.Collision(BocorMobil4, BocorMobil3, 3, 0) Or Finish.Collision(BocorMobil8, BocorMobil7, 3, 0) Or Finish.Collision(PosisiAwal, PosisiAkhir, 3, 0) Then
+        If Finish.Collision(BocorMobil2, BocorMobil, QualaLin.CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING, 0) Or Finish.Collision(BocorMobil4, BocorMobil3, QualaLin.CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING, 0) Or Finish.Collision(BocorMobil8, BocorMobil7, QualaLin.CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING, 0) Or Finish.Collision(PosisiAwal, PosisiAkhir, QualaLin.CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING, 0) Then
             PosisiFinish(I) = 1
         End If
 
@@ -59,7 +59,7 @@ Partial Module modEnemy
 
         For J = 2 To 10
             If J <> I And LanggarBeca(I) = False And JalurBeca(I) = JalurBeca(J) And Math.GetDistance2D(Beca(I).GetPosition.x, Beca(I).GetPosition.z, Beca(J).GetPosition.x, Beca(J).GetPosition.z) < 500 Then
-                If Beca(J).Collide(PosisiAwal, PosisiAkhir, 3, 0) Or Beca(J).Collide(BocorMobil8, BocorMobil7, 3, 0) Or Beca(J).Collide(BocorMobil4, BocorMobil3, 3, 0) Then
+                If Beca(J).Collide(PosisiAwal, PosisiAkhir, QualaLin.CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING, 0) Or Beca(J).Collide(BocorMobil8, BocorMobil7, QualaLin.CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING, 0) Or Beca(J).Collide(BocorMobil4, BocorMobil3, QualaLin.CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING, 0) Then
                     LanggarBeca(I) = True
                     ' The lane changes at once after a crash, and the return means at most one hit
                     ' is handled per call.
@@ -82,7 +82,7 @@ Partial Module modEnemy
             If JalurBeca(I) = 1 Then
                 For J = 1 To 25
                     If Math.GetDistance2D(Beca(I).GetPosition.x, Beca(I).GetPosition.z, Bajaj(J).GetPosition.x, Bajaj(J).GetPosition.z) < 500 Then
-                        If Bajaj(J).Collision(PosisiAwal, PosisiAkhir, 3, 0) Or Bajaj(J).Collision(BocorMobil8, BocorMobil7, 3, 0) Or Bajaj(J).Collision(BocorMobil4, BocorMobil3, 3, 0) Then
+                        If Bajaj(J).Collision(PosisiAwal, PosisiAkhir, QualaLin.CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING, 0) Or Bajaj(J).Collision(BocorMobil8, BocorMobil7, QualaLin.CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING, 0) Or Bajaj(J).Collision(BocorMobil4, BocorMobil3, QualaLin.CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING, 0) Then
                             LanggarBeca(I) = True
                             ' Both sides of the crash are flagged.
                             LanggarBajaj(J) = True
@@ -98,7 +98,7 @@ Partial Module modEnemy
             If JalurBeca(I) = 6 Then
                 For J = 26 To 50
                     If Math.GetDistance2D(Beca(I).GetPosition.x, Beca(I).GetPosition.z, Bajaj(J).GetPosition.x, Bajaj(J).GetPosition.z) < 500 Then
-                        If Bajaj(J).Collision(PosisiAwal, PosisiAkhir, 3, 0) Or Bajaj(J).Collision(BocorMobil8, BocorMobil7, 3, 0) Or Bajaj(J).Collision(BocorMobil4, BocorMobil3, 3, 0) Then
+                        If Bajaj(J).Collision(PosisiAwal, PosisiAkhir, QualaLin.CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING, 0) Or Bajaj(J).Collision(BocorMobil8, BocorMobil7, QualaLin.CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING, 0) Or Bajaj(J).Collision(BocorMobil4, BocorMobil3, QualaLin.CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING, 0) Then
                             LanggarBeca(I) = True
                             LanggarBajaj(J) = True
                             JalurBeca(I) = Jalur_Beca(JalurBeca(I), Arah)
@@ -117,7 +117,7 @@ Partial Module modEnemy
             If JalurBeca(I) = 2 Then
                 For J = 1 To 25
                     If Math.GetDistance2D(Beca(I).GetPosition.x, Beca(I).GetPosition.z, Kereta(J).GetPosition.x, Kereta(J).GetPosition.z) < 500 Then
-                        If Kereta(J).Collision(PosisiAwal, PosisiAkhir, 3, 0) Or Kereta(J).Collision(BocorMobil8, BocorMobil7, 3, 0) Or Kereta(J).Collision(BocorMobil4, BocorMobil3, 3, 0) Then
+                        If Kereta(J).Collision(PosisiAwal, PosisiAkhir, QualaLin.CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING, 0) Or Kereta(J).Collision(BocorMobil8, BocorMobil7, QualaLin.CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING, 0) Or Kereta(J).Collision(BocorMobil4, BocorMobil3, QualaLin.CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING, 0) Then
                             LanggarBeca(I) = True
                             LanggarKereta(J) = True
                             JalurBeca(I) = Jalur_Beca(JalurBeca(I), Arah)
@@ -136,7 +136,7 @@ Partial Module modEnemy
             If JalurBeca(I) = 5 Then
                 For J = 26 To 50
                     If Math.GetDistance2D(Beca(I).GetPosition.x, Beca(I).GetPosition.z, Kereta(J).GetPosition.x, Kereta(J).GetPosition.z) < 500 Then
-                        If Kereta(J).Collision(PosisiAwal, PosisiAkhir, 3, 0) Or Kereta(J).Collision(BocorMobil8, BocorMobil7, 3, 0) Or Kereta(J).Collision(BocorMobil4, BocorMobil3, 3, 0) Then
+                        If Kereta(J).Collision(PosisiAwal, PosisiAkhir, QualaLin.CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING, 0) Or Kereta(J).Collision(BocorMobil8, BocorMobil7, QualaLin.CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING, 0) Or Kereta(J).Collision(BocorMobil4, BocorMobil3, QualaLin.CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING, 0) Then
                             LanggarBeca(I) = True
                             LanggarKereta(J) = True
                             JalurBeca(I) = Jalur_Beca(JalurBeca(I), Arah)
@@ -154,7 +154,7 @@ Partial Module modEnemy
             If JalurBeca(I) = 3 Then
                 For J = 1 To 50
                     If Math.GetDistance2D(Beca(I).GetPosition.x, Beca(I).GetPosition.z, Car(J).GetPosition.x, Car(J).GetPosition.z) < 500 Then
-                        If Car(J).Collision(PosisiAwal, PosisiAkhir, 3, 0) Or Car(J).Collision(BocorMobil8, BocorMobil7, 3, 0) Or Car(J).Collision(BocorMobil4, BocorMobil3, 3, 0) Then
+                        If Car(J).Collision(PosisiAwal, PosisiAkhir, QualaLin.CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING, 0) Or Car(J).Collision(BocorMobil8, BocorMobil7, QualaLin.CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING, 0) Or Car(J).Collision(BocorMobil4, BocorMobil3, QualaLin.CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING, 0) Then
                             LanggarBeca(I) = True
                             Langgar(J) = True
                             JalurBeca(I) = Jalur_Beca(JalurBeca(I), Arah)
@@ -172,7 +172,7 @@ Partial Module modEnemy
             If JalurBeca(I) = 4 Then
                 For J = 51 To 100
                     If Math.GetDistance2D(Beca(I).GetPosition.x, Beca(I).GetPosition.z, Car(J).GetPosition.x, Car(J).GetPosition.z) < 500 Then
-                        If Car(J).Collision(PosisiAwal, PosisiAkhir, 3, 0) Or Car(J).Collision(BocorMobil8, BocorMobil7, 3, 0) Or Car(J).Collision(BocorMobil4, BocorMobil3, 3, 0) Then
+                        If Car(J).Collision(PosisiAwal, PosisiAkhir, QualaLin.CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING, 0) Or Car(J).Collision(BocorMobil8, BocorMobil7, QualaLin.CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING, 0) Or Car(J).Collision(BocorMobil4, BocorMobil3, QualaLin.CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING, 0) Then
                             LanggarBeca(I) = True
                             Langgar(J) = True
                             JalurBeca(I) = Jalur_Beca(JalurBeca(I), Arah)
@@ -192,7 +192,7 @@ Partial Module modEnemy
             If Player = 1 Then
                 ' Heroes are tested against the centre segment and the 50-unit offset segment, not
                 ' the side segments.
-                If Hero(1).Collide(BocorMobil2, BocorMobil, 3, 0) Or Hero(1).Collide(PosisiAwal, PosisiAkhir, 3, 0) Then
+                If Hero(1).Collide(BocorMobil2, BocorMobil, QualaLin.CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING, 0) Or Hero(1).Collide(PosisiAwal, PosisiAkhir, QualaLin.CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING, 0) Then
                     LanggarBeca(I) = True
                     HeroLanggar(1) = True
                     ' A hero hit flags both sides but leaves the rickshaw's lane unchanged.
@@ -200,7 +200,7 @@ Partial Module modEnemy
                 End If
             ElseIf Player = 2 Then
                 For J = 1 To 2
-                    If Hero(J).Collide(BocorMobil2, BocorMobil, 3, 0) Or Hero(J).Collide(PosisiAwal, PosisiAkhir, 3, 0) Then
+                    If Hero(J).Collide(BocorMobil2, BocorMobil, QualaLin.CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING, 0) Or Hero(J).Collide(PosisiAwal, PosisiAkhir, QualaLin.CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING, 0) Then
                         LanggarBeca(I) = True
                         HeroLanggar(J) = True
                         Return LanggarBeca(I)

@@ -77,26 +77,26 @@ Partial Module modHeroes
         ' A racer already stopped is not tested again, so Speed is not re-zeroed every frame.
         If Not HeroLanggar(I) Then
 
-            Dim City_Depan As Boolean = City2.Collision(PosisiCariDepan, PosisiCariBelakang, 3)
-            Dim City_TengahDepan As Boolean = City2.Collision(PosisiCariTengahDepan, PosisiCariTengah, 3)
+            Dim City_Depan As Boolean = City2.Collision(PosisiCariDepan, PosisiCariBelakang, QualaLin.CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING)
+            Dim City_TengahDepan As Boolean = City2.Collision(PosisiCariTengahDepan, PosisiCariTengah, QualaLin.CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING)
 
-            Dim City_Belakang As Boolean = City2.Collision(PosisiCariTengahDepan2, PosisiCariTengah2, 3)
+            Dim City_Belakang As Boolean = City2.Collision(PosisiCariTengahDepan2, PosisiCariTengah2, QualaLin.CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING)
 
-            Dim City_Bawah As Boolean = City2.Collision(PosisiAwal, PosisiAkhir, 3)
+            Dim City_Bawah As Boolean = City2.Collision(PosisiAwal, PosisiAkhir, QualaLin.CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING)
 
-            Dim Warning_Depan As Boolean = Warning.Collision(PosisiCariDepan, PosisiCariBelakang, 3)
-            Dim Warning_TengahDepan As Boolean = Warning.Collision(PosisiCariTengahDepan, PosisiCariTengah, 3)
+            Dim Warning_Depan As Boolean = Warning.Collision(PosisiCariDepan, PosisiCariBelakang, QualaLin.CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING)
+            Dim Warning_TengahDepan As Boolean = Warning.Collision(PosisiCariTengahDepan, PosisiCariTengah, QualaLin.CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING)
 
-            Dim Warning_Belakang As Boolean = Warning.Collision(PosisiCariTengahDepan2, PosisiCariTengah2, 3)
+            Dim Warning_Belakang As Boolean = Warning.Collision(PosisiCariTengahDepan2, PosisiCariTengah2, QualaLin.CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING)
 
-            Dim Warning_Bawah As Boolean = Warning.Collision(PosisiAwal, PosisiAkhir, 3)
+            Dim Warning_Bawah As Boolean = Warning.Collision(PosisiAwal, PosisiAkhir, QualaLin.CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING)
 
-            Dim Start_Depan As Boolean = StartLine.Collision(PosisiCariDepan, PosisiCariBelakang, 3)
-            Dim Start_TengahDepan As Boolean = StartLine.Collision(PosisiCariTengahDepan, PosisiCariTengah, 3)
+            Dim Start_Depan As Boolean = StartLine.Collision(PosisiCariDepan, PosisiCariBelakang, QualaLin.CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING)
+            Dim Start_TengahDepan As Boolean = StartLine.Collision(PosisiCariTengahDepan, PosisiCariTengah, QualaLin.CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING)
 
-            Dim Start_Belakang As Boolean = StartLine.Collision(PosisiCariTengahDepan2, PosisiCariTengah2, 3)
+            Dim Start_Belakang As Boolean = StartLine.Collision(PosisiCariTengahDepan2, PosisiCariTengah2, QualaLin.CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING)
 
-            Dim Start_Bawah As Boolean = StartLine.Collision(PosisiAwal, PosisiAkhir, 3)
+            Dim Start_Bawah As Boolean = StartLine.Collision(PosisiAwal, PosisiAkhir, QualaLin.CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING)
 
             ' City, barrier and start-line meshes all count as solid. A hit on any of the four
             ' segments of any mesh stops the racer.
@@ -187,12 +187,12 @@ Partial Module modHeroes
 
         ' The finish line is tested before the HeroLanggar guard, so a stopped racer touching it
         ' still finishes.
-        Dim Finish_Depan As Boolean = Finish.Collision(PosisiCariDepan, PosisiCariBelakang, 3)
-        Dim Finish_TengahDepan As Boolean = Finish.Collision(PosisiCariTengahDepan, PosisiCariTengah, 3)
+        Dim Finish_Depan As Boolean = Finish.Collision(PosisiCariDepan, PosisiCariBelakang, QualaLin.CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING)
+        Dim Finish_TengahDepan As Boolean = Finish.Collision(PosisiCariTengahDepan, PosisiCariTengah, QualaLin.CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING)
 
-        Dim Finish_Belakang As Boolean = Finish.Collision(PosisiCariTengahDepan2, PosisiCariTengah2, 3)
+        Dim Finish_Belakang As Boolean = Finish.Collision(PosisiCariTengahDepan2, PosisiCariTengah2, QualaLin.CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING)
 
-        Dim Finish_Bawah As Boolean = Finish.Collision(PosisiAwal, PosisiAkhir, 3)
+        Dim Finish_Bawah As Boolean = Finish.Collision(PosisiAwal, PosisiAkhir, QualaLin.CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING)
 
         If Finish_Depan Or Finish_TengahDepan Or Finish_Belakang Or Finish_Bawah Then
             PosisiFinish(I) = 1
@@ -211,24 +211,24 @@ Partial Module modHeroes
             If Player = 2 Then
                 If Not HeroLanggar(I) Then
                     If I = 1 Then
-                        Dim Hero_Depan As Boolean = Hero(2).Collide(PosisiCariDepan, PosisiCariBelakang, 3)
-                        Dim Hero_TengahDepan As Boolean = Hero(2).Collide(PosisiCariTengahDepan, PosisiCariTengah, 3)
+                        Dim Hero_Depan As Boolean = Hero(2).Collide(PosisiCariDepan, PosisiCariBelakang, QualaLin.CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING)
+                        Dim Hero_TengahDepan As Boolean = Hero(2).Collide(PosisiCariTengahDepan, PosisiCariTengah, QualaLin.CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING)
 
-                        Dim Hero_Belakang As Boolean = Hero(2).Collide(PosisiCariTengahDepan2, PosisiCariTengah2, 3)
+                        Dim Hero_Belakang As Boolean = Hero(2).Collide(PosisiCariTengahDepan2, PosisiCariTengah2, QualaLin.CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING)
 
-                        Dim Hero_Bawah As Boolean = Hero(2).Collide(PosisiAwal, PosisiAkhir, 3)
+                        Dim Hero_Bawah As Boolean = Hero(2).Collide(PosisiAwal, PosisiAkhir, QualaLin.CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING)
                         If Hero_Depan Or Hero_TengahDepan Or Hero_Belakang Or Hero_Bawah Then
                             HeroLanggar(1) = True
                             Speed(1) = 0
                             Return HeroLanggar(I)
                         End If
                     ElseIf I = 2 Then
-                        Dim Hero_Depan As Boolean = Hero(1).Collide(PosisiCariDepan, PosisiCariBelakang, 3)
-                        Dim Hero_TengahDepan As Boolean = Hero(1).Collide(PosisiCariTengahDepan, PosisiCariTengah, 3)
+                        Dim Hero_Depan As Boolean = Hero(1).Collide(PosisiCariDepan, PosisiCariBelakang, QualaLin.CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING)
+                        Dim Hero_TengahDepan As Boolean = Hero(1).Collide(PosisiCariTengahDepan, PosisiCariTengah, QualaLin.CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING)
 
-                        Dim Hero_Belakang As Boolean = Hero(1).Collide(PosisiCariTengahDepan2, PosisiCariTengah2, 3)
+                        Dim Hero_Belakang As Boolean = Hero(1).Collide(PosisiCariTengahDepan2, PosisiCariTengah2, QualaLin.CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING)
 
-                        Dim Hero_Bawah As Boolean = Hero(1).Collide(PosisiAwal, PosisiAkhir, 3)
+                        Dim Hero_Bawah As Boolean = Hero(1).Collide(PosisiAwal, PosisiAkhir, QualaLin.CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING)
 
                         If Hero_Depan Or Hero_TengahDepan Or Hero_Belakang Or Hero_Bawah Then
                             HeroLanggar(2) = True
@@ -241,11 +241,11 @@ Partial Module modHeroes
 
             If Not HeroLanggar(I) Then
                 For Nomor = 1 To 100
-                    Dim Car_Depan As Boolean = Car(Nomor).Collision(PosisiCariDepan, PosisiCariBelakang, 3)
-                    Dim Car_TengahDepan As Boolean = Car(Nomor).Collision(PosisiCariTengahDepan, PosisiCariTengah, 3)
-                    Dim Car_Belakang As Boolean = Car(Nomor).Collision(PosisiCariTengahDepan2, PosisiCariTengah2, 3)
+                    Dim Car_Depan As Boolean = Car(Nomor).Collision(PosisiCariDepan, PosisiCariBelakang, QualaLin.CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING)
+                    Dim Car_TengahDepan As Boolean = Car(Nomor).Collision(PosisiCariTengahDepan, PosisiCariTengah, QualaLin.CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING)
+                    Dim Car_Belakang As Boolean = Car(Nomor).Collision(PosisiCariTengahDepan2, PosisiCariTengah2, QualaLin.CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING)
 
-                    Dim Car_Bawah As Boolean = Car(Nomor).Collision(PosisiAwal, PosisiAkhir, 3)
+                    Dim Car_Bawah As Boolean = Car(Nomor).Collision(PosisiAwal, PosisiAkhir, QualaLin.CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING)
 
                     If Car_Depan Or Car_TengahDepan Or Car_Belakang Or Car_Bawah Then
                         ' Only these indices set the busted status. Any other car still stops the
@@ -268,10 +268,10 @@ Partial Module modHeroes
 
             If Not HeroLanggar(I) Then
                 For Nomor = 1 To 30
-                    Dim Bajaji_Depan As Boolean = Bajaj(Nomor).Collision(PosisiAwal, PosisiAkhir, 3)
-                    Dim Bajaji_Belakang As Boolean = Bajaj(Nomor).Collision(PosisiCariDepan, PosisiCariBelakang, 3)
-                    Dim Bajaji_TengahDepan As Boolean = Bajaj(Nomor).Collision(PosisiCariTengahDepan, PosisiCariTengah, 3)
-                    Dim Bajaji_Bawah As Boolean = Bajaj(Nomor).Collision(PosisiCariTengahDepan2, PosisiCariTengah2, 3)
+                    Dim Bajaji_Depan As Boolean = Bajaj(Nomor).Collision(PosisiAwal, PosisiAkhir, QualaLin.CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING)
+                    Dim Bajaji_Belakang As Boolean = Bajaj(Nomor).Collision(PosisiCariDepan, PosisiCariBelakang, QualaLin.CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING)
+                    Dim Bajaji_TengahDepan As Boolean = Bajaj(Nomor).Collision(PosisiCariTengahDepan, PosisiCariTengah, QualaLin.CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING)
+                    Dim Bajaji_Bawah As Boolean = Bajaj(Nomor).Collision(PosisiCariTengahDepan2, PosisiCariTengah2, QualaLin.CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING)
 
                     If Bajaji_Depan Or Bajaji_TengahDepan Or Bajaji_Belakang Or Bajaji_Bawah Then
                         HeroLanggar(I) = True
@@ -284,10 +284,10 @@ Partial Module modHeroes
 
             If Not HeroLanggar(I) Then
                 For Nomor = 1 To 30
-                    Dim Kereta_Depan As Boolean = Kereta(Nomor).Collision(PosisiAwal, PosisiAkhir, 3)
-                    Dim Kereta_Belakang As Boolean = Kereta(Nomor).Collision(PosisiCariDepan, PosisiCariBelakang, 3)
-                    Dim Kereta_TengahDepan As Boolean = Kereta(Nomor).Collision(PosisiCariTengahDepan, PosisiCariTengah, 3)
-                    Dim Kereta_Bawah As Boolean = Kereta(Nomor).Collision(PosisiCariTengahDepan2, PosisiCariTengah2, 3)
+                    Dim Kereta_Depan As Boolean = Kereta(Nomor).Collision(PosisiAwal, PosisiAkhir, QualaLin.CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING)
+                    Dim Kereta_Belakang As Boolean = Kereta(Nomor).Collision(PosisiCariDepan, PosisiCariBelakang, QualaLin.CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING)
+                    Dim Kereta_TengahDepan As Boolean = Kereta(Nomor).Collision(PosisiCariTengahDepan, PosisiCariTengah, QualaLin.CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING)
+                    Dim Kereta_Bawah As Boolean = Kereta(Nomor).Collision(PosisiCariTengahDepan2, PosisiCariTengah2, QualaLin.CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING)
 
                     If Kereta_Depan Or Kereta_TengahDepan Or Kereta_Belakang Or Kereta_Bawah Then
                         ' As with cars, only these indices set the busted status; any other hit
@@ -310,10 +310,10 @@ Partial Module modHeroes
 
             If Not HeroLanggar(I) Then
                 For Nomor = 2 To 10
-                    Dim Beca_Bawah As Boolean = Beca(Nomor).Collide(PosisiAwal, PosisiAkhir, 3)
-                    Dim Beca_Depan As Boolean = Beca(Nomor).Collide(PosisiCariDepan, PosisiCariBelakang, 3)
-                    Dim Beca_Tengahdepan As Boolean = Beca(Nomor).Collide(PosisiCariTengahDepan, PosisiCariTengah, 3)
-                    Dim Beca_Belakang As Boolean = Beca(Nomor).Collide(PosisiCariTengahDepan2, PosisiCariTengah2, 3)
+                    Dim Beca_Bawah As Boolean = Beca(Nomor).Collide(PosisiAwal, PosisiAkhir, QualaLin.CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING)
+                    Dim Beca_Depan As Boolean = Beca(Nomor).Collide(PosisiCariDepan, PosisiCariBelakang, QualaLin.CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING)
+                    Dim Beca_Tengahdepan As Boolean = Beca(Nomor).Collide(PosisiCariTengahDepan, PosisiCariTengah, QualaLin.CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING)
+                    Dim Beca_Belakang As Boolean = Beca(Nomor).Collide(PosisiCariTengahDepan2, PosisiCariTengah2, QualaLin.CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING)
                     If Beca_Depan Or Beca_Tengahdepan Or Beca_Belakang Or Beca_Bawah Then
                         HeroLanggar(I) = True
                         Speed(I) = 0

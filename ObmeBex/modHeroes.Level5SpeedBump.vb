@@ -78,10 +78,10 @@ Partial Module modHeroes
 
         ' Any of the four segments touching this pedestrian counts as a hit. Every Or operand is
         ' evaluated, because Or does not short-circuit.
-        If (HumanWalking05.Collision(PosAwalKiriTengah, PosAkhirKiriTengah, 3) Or _
-            HumanWalking05.Collision(PosAwalTengahKanan, PosAkhirTengahKanan, 3) Or _
-            HumanWalking05.Collision(PosAwalTengahKiri, PosAkhirTengahKiri, 3) Or _
-            HumanWalking05.Collision(PosisiAwal, PosisiAkhir, 3)) Then
+        If (HumanWalking05.Collision(PosAwalKiriTengah, PosAkhirKiriTengah, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING) Or _
+            HumanWalking05.Collision(PosAwalTengahKanan, PosAkhirTengahKanan, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING) Or _
+            HumanWalking05.Collision(PosAwalTengahKiri, PosAkhirTengahKiri, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING) Or _
+            HumanWalking05.Collision(PosisiAwal, PosisiAkhir, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING)) Then
 
             ' Cap the speed at 15 until the countdown ends and speed returns to 20. The timer
             ' restarts at 1 even if a countdown is already running.
@@ -116,10 +116,10 @@ Partial Module modHeroes
 
         End If
 
-        If (HumanWalking04.Collision(PosAwalKiriTengah, PosAkhirKiriTengah, 3) Or _
-            HumanWalking04.Collision(PosAwalTengahKanan, PosAkhirTengahKanan, 3) Or _
-            HumanWalking04.Collision(PosAwalTengahKiri, PosAkhirTengahKiri, 3) Or _
-            HumanWalking04.Collision(PosisiAwal, PosisiAkhir, 3)) Then
+        If (HumanWalking04.Collision(PosAwalKiriTengah, PosAkhirKiriTengah, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING) Or _
+            HumanWalking04.Collision(PosAwalTengahKanan, PosAkhirTengahKanan, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING) Or _
+            HumanWalking04.Collision(PosAwalTengahKiri, PosAkhirTengahKiri, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING) Or _
+            HumanWalking04.Collision(PosisiAwal, PosisiAkhir, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING)) Then
 
             HeroMaxSpeed(I) = 15
             SpeedBumpTime(I) = 1
@@ -147,10 +147,10 @@ Partial Module modHeroes
 
         End If
 
-        If (HumanWalking03.Collision(PosAwalKiriTengah, PosAkhirKiriTengah, 3) Or _
-            HumanWalking03.Collision(PosAwalTengahKanan, PosAkhirTengahKanan, 3) Or _
-            HumanWalking03.Collision(PosAwalTengahKiri, PosAkhirTengahKiri, 3) Or _
-            HumanWalking03.Collision(PosisiAwal, PosisiAkhir, 3)) Then
+        If (HumanWalking03.Collision(PosAwalKiriTengah, PosAkhirKiriTengah, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING) Or _
+            HumanWalking03.Collision(PosAwalTengahKanan, PosAkhirTengahKanan, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING) Or _
+            HumanWalking03.Collision(PosAwalTengahKiri, PosAkhirTengahKiri, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING) Or _
+            HumanWalking03.Collision(PosisiAwal, PosisiAkhir, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING)) Then
 
             HeroMaxSpeed(I) = 15
             SpeedBumpTime(I) = 1
@@ -178,10 +178,10 @@ Partial Module modHeroes
 
         End If
 
-        If (SHuman03.Collision(PosAwalKiriTengah, PosAkhirKiriTengah, 3) Or _
-            SHuman03.Collision(PosAwalTengahKanan, PosAkhirTengahKanan, 3) Or _
-            SHuman03.Collision(PosAwalTengahKiri, PosAkhirTengahKiri, 3) Or _
-            SHuman03.Collision(PosisiAwal, PosisiAkhir, 3)) Then
+        If (SHuman03.Collision(PosAwalKiriTengah, PosAkhirKiriTengah, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING) Or _
+            SHuman03.Collision(PosAwalTengahKanan, PosAkhirTengahKanan, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING) Or _
+            SHuman03.Collision(PosAwalTengahKiri, PosAkhirTengahKiri, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING) Or _
+            SHuman03.Collision(PosisiAwal, PosisiAkhir, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING)) Then
 
             HeroMaxSpeed(I) = 15
             SpeedBumpTime(I) = 1
@@ -209,10 +209,10 @@ Partial Module modHeroes
 
         End If
 
-        If (SHuman02.Collision(PosAwalKiriTengah, PosAkhirKiriTengah, 3) Or _
-            SHuman02.Collision(PosAwalTengahKanan, PosAkhirTengahKanan, 3) Or _
-            SHuman02.Collision(PosAwalTengahKiri, PosAkhirTengahKiri, 3) Or _
-            SHuman02.Collision(PosisiAwal, PosisiAkhir, 3)) Then
+        If (SHuman02.Collision(PosAwalKiriTengah, PosAkhirKiriTengah, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING) Or _
+            SHuman02.Collision(PosAwalTengahKanan, PosAkhirTengahKanan, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING) Or _
+            SHuman02.Collision(PosAwalTengahKiri, PosAkhirTengahKiri, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING) Or _
+            SHuman02.Collision(PosisiAwal, PosisiAkhir, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING)) Then
 
             HeroMaxSpeed(I) = 15
             SpeedBumpTime(I) = 1
@@ -240,10 +240,10 @@ Partial Module modHeroes
 
         End If
 
-        If (SHuman04.Collision(PosAwalKiriTengah, PosAkhirKiriTengah, 3) Or _
-            SHuman04.Collision(PosAwalTengahKanan, PosAkhirTengahKanan, 3) Or _
-            SHuman04.Collision(PosAwalTengahKiri, PosAkhirTengahKiri, 3) Or _
-            SHuman04.Collision(PosisiAwal, PosisiAkhir, 3)) Then
+        If (SHuman04.Collision(PosAwalKiriTengah, PosAkhirKiriTengah, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING) Or _
+            SHuman04.Collision(PosAwalTengahKanan, PosAkhirTengahKanan, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING) Or _
+            SHuman04.Collision(PosAwalTengahKiri, PosAkhirTengahKiri, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING) Or _
+            SHuman04.Collision(PosisiAwal, PosisiAkhir, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING)) Then
 
             HeroMaxSpeed(I) = 15
             SpeedBumpTime(I) = 1
@@ -272,14 +272,14 @@ Partial Module modHeroes
         End If
 
         ' Two different pedestrians both seat passenger 2.
-        If (SHuman05.Collision(PosAwalKiriTengah, PosAkhirKiriTengah, 3) Or _
-            SHuman05.Collision(PosAwalTengahKanan, PosAkhirTengahKanan, 3) Or _
-            SHuman05.Collision(PosAwalTengahKiri, PosAkhirTengahKiri, 3) Or _
-            SHuman05.Collision(PosisiAwal, PosisiAkhir, 3) Or _
-            HumanWalking02.Collision(PosAwalKiriTengah, PosAkhirKiriTengah, 3) Or _
-            HumanWalking02.Collision(PosAwalTengahKanan, PosAkhirTengahKanan, 3) Or _
-            HumanWalking02.Collision(PosAwalTengahKiri, PosAkhirTengahKiri, 3) Or _
-            HumanWalking02.Collision(PosisiAwal, PosisiAkhir, 3)) Then
+        If (SHuman05.Collision(PosAwalKiriTengah, PosAkhirKiriTengah, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING) Or _
+            SHuman05.Collision(PosAwalTengahKanan, PosAkhirTengahKanan, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING) Or _
+            SHuman05.Collision(PosAwalTengahKiri, PosAkhirTengahKiri, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING) Or _
+            SHuman05.Collision(PosisiAwal, PosisiAkhir, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING) Or _
+            HumanWalking02.Collision(PosAwalKiriTengah, PosAkhirKiriTengah, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING) Or _
+            HumanWalking02.Collision(PosAwalTengahKanan, PosAkhirTengahKanan, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING) Or _
+            HumanWalking02.Collision(PosAwalTengahKiri, PosAkhirTengahKiri, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING) Or _
+            HumanWalking02.Collision(PosisiAwal, PosisiAkhir, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING)) Then
 
             HeroMaxSpeed(I) = 15
             SpeedBumpTime(I) = 1
@@ -309,14 +309,14 @@ Partial Module modHeroes
 
         ' The blocks run in sequence, so when several pedestrians are hit in one call, the last
         ' matching block decides the passenger. This block, passenger 1, has final say.
-        If (SHuman01.Collision(PosAwalKiriTengah, PosAkhirKiriTengah, 3) Or _
-            SHuman01.Collision(PosAwalTengahKanan, PosAkhirTengahKanan, 3) Or _
-            SHuman01.Collision(PosAwalTengahKiri, PosAkhirTengahKiri, 3) Or _
-            SHuman01.Collision(PosisiAwal, PosisiAkhir, 3) Or _
-            HumanWalking01.Collision(PosAwalKiriTengah, PosAkhirKiriTengah, 3) Or _
-            HumanWalking01.Collision(PosAwalTengahKanan, PosAkhirTengahKanan, 3) Or _
-            HumanWalking01.Collision(PosAwalTengahKiri, PosAkhirTengahKiri, 3) Or _
-            HumanWalking01.Collision(PosisiAwal, PosisiAkhir, 3)) Then
+        If (SHuman01.Collision(PosAwalKiriTengah, PosAkhirKiriTengah, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING) Or _
+            SHuman01.Collision(PosAwalTengahKanan, PosAkhirTengahKanan, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING) Or _
+            SHuman01.Collision(PosAwalTengahKiri, PosAkhirTengahKiri, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING) Or _
+            SHuman01.Collision(PosisiAwal, PosisiAkhir, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING) Or _
+            HumanWalking01.Collision(PosAwalKiriTengah, PosAkhirKiriTengah, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING) Or _
+            HumanWalking01.Collision(PosAwalTengahKanan, PosAkhirTengahKanan, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING) Or _
+            HumanWalking01.Collision(PosAwalTengahKiri, PosAkhirTengahKiri, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING) Or _
+            HumanWalking01.Collision(PosisiAwal, PosisiAkhir, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING)) Then
 
             HeroMaxSpeed(I) = 15
             SpeedBumpTime(I) = 1

@@ -79,7 +79,7 @@ Partial Module modHeroes
         ' blocks below run in sequence and each overwrites the passenger flags. If several figures
         ' are hit in one call, the last matching block wins, so SHuman01/HumanWalking01 take
         ' precedence.
-        If HumanWalking05.Collision(Senter01, Senter02, CType(3, CONST_TV_TESTTYPE)) Or HumanWalking05.Collision(Kiri01, Kiri02, CType(3, CONST_TV_TESTTYPE)) Or HumanWalking05.Collision(Kanan01, Kanan02, CType(3, CONST_TV_TESTTYPE)) Or HumanWalking05.Collision(PosisiAwal, PosisiAkhir, CType(3, CONST_TV_TESTTYPE)) Then
+        If HumanWalking05.Collision(Senter01, Senter02, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING) Or HumanWalking05.Collision(Kiri01, Kiri02, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING) Or HumanWalking05.Collision(Kanan01, Kanan02, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING) Or HumanWalking05.Collision(PosisiAwal, PosisiAkhir, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING) Then
             ' A hit always sets the cap to 20 and restarts the timer at 1, even in the middle of a
             ' countdown. Staying in contact keeps the slowdown from ending.
             HeroMaxSpeed(I) = 20
@@ -113,7 +113,7 @@ Partial Module modHeroes
             AdaPenumpang(I, 8) = True
         End If
 
-        If HumanWalking04.Collision(Senter01, Senter02, CType(3, CONST_TV_TESTTYPE)) Or HumanWalking04.Collision(Kiri01, Kiri02, CType(3, CONST_TV_TESTTYPE)) Or HumanWalking04.Collision(Kanan01, Kanan02, CType(3, CONST_TV_TESTTYPE)) Or HumanWalking04.Collision(PosisiAwal, PosisiAkhir, CType(3, CONST_TV_TESTTYPE)) Then
+        If HumanWalking04.Collision(Senter01, Senter02, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING) Or HumanWalking04.Collision(Kiri01, Kiri02, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING) Or HumanWalking04.Collision(Kanan01, Kanan02, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING) Or HumanWalking04.Collision(PosisiAwal, PosisiAkhir, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING) Then
             HeroMaxSpeed(I) = 20
             SpeedBumpTime(I) = 1
             If I = 1 Then Form1.WPP1.Value = 100 Else Form1.WPP2.Value = 100
@@ -136,7 +136,7 @@ Partial Module modHeroes
             AdaPenumpang(I, 8) = False
         End If
 
-        If HumanWalking03.Collision(Senter01, Senter02, CType(3, CONST_TV_TESTTYPE)) Or HumanWalking03.Collision(Kiri01, Kiri02, CType(3, CONST_TV_TESTTYPE)) Or HumanWalking03.Collision(Kanan01, Kanan02, CType(3, CONST_TV_TESTTYPE)) Or HumanWalking03.Collision(PosisiAwal, PosisiAkhir, CType(3, CONST_TV_TESTTYPE)) Then
+        If HumanWalking03.Collision(Senter01, Senter02, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING) Or HumanWalking03.Collision(Kiri01, Kiri02, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING) Or HumanWalking03.Collision(Kanan01, Kanan02, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING) Or HumanWalking03.Collision(PosisiAwal, PosisiAkhir, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING) Then
             HeroMaxSpeed(I) = 20
             SpeedBumpTime(I) = 1
             If I = 1 Then Form1.WPP1.Value = 100 Else Form1.WPP2.Value = 100
@@ -158,7 +158,7 @@ Partial Module modHeroes
             AdaPenumpang(I, 8) = False
         End If
 
-        If SHuman03.Collision(Senter01, Senter02, CType(3, CONST_TV_TESTTYPE)) Or SHuman03.Collision(Kiri01, Kiri02, CType(3, CONST_TV_TESTTYPE)) Or SHuman03.Collision(Kanan01, Kanan02, CType(3, CONST_TV_TESTTYPE)) Or SHuman03.Collision(PosisiAwal, PosisiAkhir, CType(3, CONST_TV_TESTTYPE)) Then
+        If SHuman03.Collision(Senter01, Senter02, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING) Or SHuman03.Collision(Kiri01, Kiri02, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING) Or SHuman03.Collision(Kanan01, Kanan02, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING) Or SHuman03.Collision(PosisiAwal, PosisiAkhir, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING) Then
             HeroMaxSpeed(I) = 20
             SpeedBumpTime(I) = 1
             If I = 1 Then Form1.WPP1.Value = 100 Else Form1.WPP2.Value = 100
@@ -180,7 +180,7 @@ Partial Module modHeroes
             AdaPenumpang(I, 8) = False
         End If
 
-        If SHuman02.Collision(Senter01, Senter02, CType(3, CONST_TV_TESTTYPE)) Or SHuman02.Collision(Kiri01, Kiri02, CType(3, CONST_TV_TESTTYPE)) Or SHuman02.Collision(Kanan01, Kanan02, CType(3, CONST_TV_TESTTYPE)) Or SHuman02.Collision(PosisiAwal, PosisiAkhir, CType(3, CONST_TV_TESTTYPE)) Then
+        If SHuman02.Collision(Senter01, Senter02, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING) Or SHuman02.Collision(Kiri01, Kiri02, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING) Or SHuman02.Collision(Kanan01, Kanan02, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING) Or SHuman02.Collision(PosisiAwal, PosisiAkhir, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING) Then
             HeroMaxSpeed(I) = 20
             SpeedBumpTime(I) = 1
             If I = 1 Then Form1.WPP1.Value = 100 Else Form1.WPP2.Value = 100
@@ -202,7 +202,7 @@ Partial Module modHeroes
             AdaPenumpang(I, 8) = False
         End If
 
-        If SHuman04.Collision(Senter01, Senter02, CType(3, CONST_TV_TESTTYPE)) Or SHuman04.Collision(Kiri01, Kiri02, CType(3, CONST_TV_TESTTYPE)) Or SHuman04.Collision(Kanan01, Kanan02, CType(3, CONST_TV_TESTTYPE)) Or SHuman04.Collision(PosisiAwal, PosisiAkhir, CType(3, CONST_TV_TESTTYPE)) Then
+        If SHuman04.Collision(Senter01, Senter02, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING) Or SHuman04.Collision(Kiri01, Kiri02, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING) Or SHuman04.Collision(Kanan01, Kanan02, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING) Or SHuman04.Collision(PosisiAwal, PosisiAkhir, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING) Then
             HeroMaxSpeed(I) = 20
             SpeedBumpTime(I) = 1
             If I = 1 Then Form1.WPP1.Value = 100 Else Form1.WPP2.Value = 100
@@ -225,7 +225,7 @@ Partial Module modHeroes
         End If
 
         ' Two different figures, SHuman05 and HumanWalking02, both seat passenger 2.
-        If SHuman05.Collision(Senter01, Senter02, CType(3, CONST_TV_TESTTYPE)) Or SHuman05.Collision(Kiri01, Kiri02, CType(3, CONST_TV_TESTTYPE)) Or SHuman05.Collision(Kanan01, Kanan02, CType(3, CONST_TV_TESTTYPE)) Or SHuman05.Collision(PosisiAwal, PosisiAkhir, CType(3, CONST_TV_TESTTYPE)) Or HumanWalking02.Collision(Senter01, Senter02, CType(3, CONST_TV_TESTTYPE)) Or HumanWalking02.Collision(Kiri01, Kiri02, CType(3, CONST_TV_TESTTYPE)) Or HumanWalking02.Collision(Kanan01, Kanan02, CType(3, CONST_TV_TESTTYPE)) Or HumanWalking02.Collision(PosisiAwal, PosisiAkhir, CType(3, CONST_TV_TESTTYPE)) Then
+        If SHuman05.Collision(Senter01, Senter02, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING) Or SHuman05.Collision(Kiri01, Kiri02, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING) Or SHuman05.Collision(Kanan01, Kanan02, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING) Or SHuman05.Collision(PosisiAwal, PosisiAkhir, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING) Or HumanWalking02.Collision(Senter01, Senter02, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING) Or HumanWalking02.Collision(Kiri01, Kiri02, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING) Or HumanWalking02.Collision(Kanan01, Kanan02, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING) Or HumanWalking02.Collision(PosisiAwal, PosisiAkhir, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING) Then
             HeroMaxSpeed(I) = 20
             SpeedBumpTime(I) = 1
             If I = 1 Then Form1.WPP1.Value = 100 Else Form1.WPP2.Value = 100
@@ -248,7 +248,7 @@ Partial Module modHeroes
         End If
 
         ' Two different figures, SHuman01 and HumanWalking01, both seat passenger 1.
-        If SHuman01.Collision(Senter01, Senter02, CType(3, CONST_TV_TESTTYPE)) Or SHuman01.Collision(Kiri01, Kiri02, CType(3, CONST_TV_TESTTYPE)) Or SHuman01.Collision(Kanan01, Kanan02, CType(3, CONST_TV_TESTTYPE)) Or SHuman01.Collision(PosisiAwal, PosisiAkhir, CType(3, CONST_TV_TESTTYPE)) Or HumanWalking01.Collision(Senter01, Senter02, CType(3, CONST_TV_TESTTYPE)) Or HumanWalking01.Collision(Kiri01, Kiri02, CType(3, CONST_TV_TESTTYPE)) Or HumanWalking01.Collision(Kanan01, Kanan02, CType(3, CONST_TV_TESTTYPE)) Or HumanWalking01.Collision(PosisiAwal, PosisiAkhir, CType(3, CONST_TV_TESTTYPE)) Then
+        If SHuman01.Collision(Senter01, Senter02, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING) Or SHuman01.Collision(Kiri01, Kiri02, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING) Or SHuman01.Collision(Kanan01, Kanan02, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING) Or SHuman01.Collision(PosisiAwal, PosisiAkhir, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING) Or HumanWalking01.Collision(Senter01, Senter02, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING) Or HumanWalking01.Collision(Kiri01, Kiri02, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING) Or HumanWalking01.Collision(Kanan01, Kanan02, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING) Or HumanWalking01.Collision(PosisiAwal, PosisiAkhir, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING) Then
             HeroMaxSpeed(I) = 20
             SpeedBumpTime(I) = 1
             If I = 1 Then Form1.WPP1.Value = 100 Else Form1.WPP2.Value = 100

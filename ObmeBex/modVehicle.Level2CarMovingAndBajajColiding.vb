@@ -152,17 +152,17 @@ Partial Module modVehicle
         ' Taxis 1 to 15 and 16 to 30 form two rings. Each taxi checks the one after it, and 15 and
         ' 30 wrap to 1 and 16.
         If I <> 30 And I <> 15 And LanggarBajaj(I) = False Then
-            If Bajaj(I + 1).Collision(bawah1, bawah2, 3) = True Then
+            If Bajaj(I + 1).Collision(bawah1, bawah2, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING) = True Then
                 LanggarBajaj(I) = True
                 Return LanggarBajaj(I)
             End If
         ElseIf I = 15 Then
-            If Bajaj(1).Collision(bawah1, bawah2, 3) = True Then
+            If Bajaj(1).Collision(bawah1, bawah2, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING) = True Then
                 LanggarBajaj(I) = True
                 Return LanggarBajaj(I)
             End If
         ElseIf I = 30 Then
-            If Bajaj(16).Collision(bawah1, bawah2, 3) = True Then
+            If Bajaj(16).Collision(bawah1, bawah2, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING) = True Then
                 LanggarBajaj(I) = True
                 Return LanggarBajaj(I)
             End If
@@ -173,7 +173,7 @@ Partial Module modVehicle
                 ' flags both vehicles.
                 If JalurBeca(H) = 1 Or JalurBeca(H) = 6 Then
                     If Math.GetDistance2D(Beca(H).GetPosition.x, Beca(H).GetPosition.z, Bajaj(I).GetPosition.x, Bajaj(I).GetPosition.z) < 500 Then
-                        If Beca(H).Collide(bawah1, bawah2, 3) Or Beca(H).Collide(PosisiAwal, PosisiAkhir, 3) Then
+                        If Beca(H).Collide(bawah1, bawah2, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING) Or Beca(H).Collide(PosisiAwal, PosisiAkhir, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING) Then
                             LanggarBajaj(I) = True
                             LanggarBeca(H) = True
                             Return LanggarBajaj(I)
@@ -186,7 +186,7 @@ Partial Module modVehicle
             ' With one player only Hero(1) is tested. With two players, the honk plays on the
             ' buffer of the player that was hit.
             If Player = 1 Then
-                If Hero(1).Collide(bawah1, bawah2, 3) Or Hero(1).Collide(PosisiAwal, PosisiAkhir, 3) Then
+                If Hero(1).Collide(bawah1, bawah2, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING) Or Hero(1).Collide(PosisiAwal, PosisiAkhir, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING) Then
                     LanggarBajaj(I) = True
                     SFXKlakson(1).SetPosition(Bajaj(I).GetPosition.x, Bajaj(I).GetPosition.y, Bajaj(I).GetPosition.z)
                     SFXKlakson(1).Volume = -10000 + Form1.SuaraBar.Value * 100
@@ -195,7 +195,7 @@ Partial Module modVehicle
                 End If
             ElseIf Player = 2 Then
                 For H = 1 To 2
-                    If Hero(H).Collide(bawah1, bawah2, 3) Or Hero(H).Collide(PosisiAwal, PosisiAkhir, 3) Then
+                    If Hero(H).Collide(bawah1, bawah2, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING) Or Hero(H).Collide(PosisiAwal, PosisiAkhir, CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING) Then
                         LanggarBajaj(I) = True
                         SFXKlakson(H).SetPosition(Bajaj(I).GetPosition.x, Bajaj(I).GetPosition.y, Bajaj(I).GetPosition.z)
                         SFXKlakson(H).Volume = -10000 + Form1.SuaraBar.Value * 100

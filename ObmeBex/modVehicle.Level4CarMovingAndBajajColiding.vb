@@ -169,17 +169,17 @@ Partial Module modVehicle
         ' Each taxi checks only the next one in its group. Taxis 1 to 10 form one ring, with 10
         ' checking 1. Taxis 11 to 20 form another, with 20 checking 11.
         If I <> 10 And I <> 20 And LanggarBajaj(I) = False Then
-            If Bajaj(I + 1).Collision(PosisiSementara, PosisiSementara2, 3) = True Then
+            If Bajaj(I + 1).Collision(PosisiSementara, PosisiSementara2, QualaLin.CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING) = True Then
                 LanggarBajaj(I) = True
                 Return LanggarBajaj(I)
             End If
         ElseIf I = 10 Then
-            If Bajaj(1).Collision(PosisiSementara, PosisiSementara2, 3) = True Then
+            If Bajaj(1).Collision(PosisiSementara, PosisiSementara2, QualaLin.CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING) = True Then
                 LanggarBajaj(I) = True
                 Return LanggarBajaj(I)
             End If
         ElseIf I = 20 Then
-            If Bajaj(11).Collision(PosisiSementara, PosisiSementara2, 3) = True Then
+            If Bajaj(11).Collision(PosisiSementara, PosisiSementara2, QualaLin.CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING) = True Then
                 LanggarBajaj(I) = True
                 Return LanggarBajaj(I)
             End If
@@ -191,7 +191,7 @@ Partial Module modVehicle
                 ' segment and the real move are checked.
                 If JalurBeca(J) = 1 Or JalurBeca(J) = 6 Then
                     If Math.GetDistance2D(Beca(J).GetPosition.x, Beca(J).GetPosition.z, Bajaj(I).GetPosition.x, Bajaj(I).GetPosition.z) < 500 Then
-                        If Beca(J).Collide(PosisiSementara, PosisiSementara2, 3) = True Or Beca(J).Collide(PosisiAwal, PosisiAkhir, 3) = True Then
+                        If Beca(J).Collide(PosisiSementara, PosisiSementara2, QualaLin.CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING) = True Or Beca(J).Collide(PosisiAwal, PosisiAkhir, QualaLin.CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING) = True Then
                             LanggarBajaj(I) = True
                             Return LanggarBajaj(I)
                         End If
@@ -204,7 +204,7 @@ Partial Module modVehicle
             ' In one-player mode only Hero(1) exists. In two-player mode the horn sounds on the
             ' hit player's own channel.
             If Player = 1 Then
-                If Hero(1).Collide(PosisiSementara, PosisiSementara2, 3) = True Or Hero(1).Collide(PosisiAwal, PosisiAkhir, 3) = True Then
+                If Hero(1).Collide(PosisiSementara, PosisiSementara2, QualaLin.CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING) = True Or Hero(1).Collide(PosisiAwal, PosisiAkhir, QualaLin.CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING) = True Then
                     LanggarBajaj(I) = True
                     SFXKlakson(1).SetPosition(Bajaj(I).GetPosition.x, Bajaj(I).GetPosition.y, Bajaj(I).GetPosition.z)
                     SFXKlakson(1).Volume = -10000 + Form1.SuaraBar.Value * 100
@@ -213,7 +213,7 @@ Partial Module modVehicle
                 End If
             ElseIf Player = 2 Then
                 For J = 1 To 2
-                    If Hero(J).Collide(PosisiSementara, PosisiSementara2, 3) = True Or Hero(J).Collide(PosisiAwal, PosisiAkhir, 3) = True Then
+                    If Hero(J).Collide(PosisiSementara, PosisiSementara2, QualaLin.CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING) = True Or Hero(J).Collide(PosisiAwal, PosisiAkhir, QualaLin.CONST_TV_TESTTYPE.TV_TESTTYPE_ACCURATETESTING) = True Then
                         LanggarBajaj(I) = True
                         SFXKlakson(J).SetPosition(Bajaj(I).GetPosition.x, Bajaj(I).GetPosition.y, Bajaj(I).GetPosition.z)
                         SFXKlakson(J).Volume = -10000 + Form1.SuaraBar.Value * 100
