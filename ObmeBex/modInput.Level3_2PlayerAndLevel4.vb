@@ -13,35 +13,35 @@ Partial Module modInput
 		
 		' These must be read before any MoveRelative below. On a collision the boat is returned to
 		' them.
-		HeroOldPos(1) = CType(Hero(1), QualaLin._TVActor2).GetPosition
-		HeroCityOldPos(1) = CType(Hero(1), QualaLin._TVActor2).GetPosition
+		HeroOldPos(1) = Hero(1).GetPosition
+		HeroCityOldPos(1) = Hero(1).GetPosition
 		
-		HeroOldPos(2) = CType(Hero(2), QualaLin._TVActor2).GetPosition
-		HeroCityOldPos(2) = CType(Hero(2), QualaLin._TVActor2).GetPosition
+		HeroOldPos(2) = Hero(2).GetPosition
+		HeroCityOldPos(2) = Hero(2).GetPosition
 		
 		' P only takes effect while Status is exactly "Running Level 3", and M only while it is
 		' "Paused". Any other status ignores both keys.
-		If CType(Input, QualaLin._TVInputEngine).IsKeyPressed(QualaLin.CONST_TV_KEY.TV_KEY_P) And Status = "Running Level 3" Then
+		If Input.IsKeyPressed(QualaLin.CONST_TV_KEY.TV_KEY_P) And Status = "Running Level 3" Then
 			Status = "Paused"
 		End If
-		If CType(Input, QualaLin._TVInputEngine).IsKeyPressed(QualaLin.CONST_TV_KEY.TV_KEY_M) And Status = "Paused" Then
+		If Input.IsKeyPressed(QualaLin.CONST_TV_KEY.TV_KEY_M) And Status = "Paused" Then
 			Status = "Running Level 3"
 		End If
-		If CType(Input, QualaLin._TVInputEngine).IsKeyPressed(QualaLin.CONST_TV_KEY.TV_KEY_ESCAPE) Then
+		If Input.IsKeyPressed(QualaLin.CONST_TV_KEY.TV_KEY_ESCAPE) Then
 			' Only the music for the current Level is stopped. A Level outside 1 to 6 stops none
 			' before the level is unloaded.
 			If Level = 1 Then
-				CType(MusikLevel1, TV3DMedia._TVSoundWaveStereo).Stop_()
+				MusikLevel1.Stop_()
 			ElseIf Level = 2 Then 
-				CType(MusikLevel2, TV3DMedia._TVSoundWaveStereo).Stop_()
+				MusikLevel2.Stop_()
 			ElseIf Level = 3 Then 
-				CType(MusikLevel3, TV3DMedia._TVSoundWaveStereo).Stop_()
+				MusikLevel3.Stop_()
 			ElseIf Level = 4 Then 
-				CType(MusikLevel4, TV3DMedia._TVSoundWaveStereo).Stop_()
+				MusikLevel4.Stop_()
 			ElseIf Level = 5 Then 
-				CType(MusikLevel5, TV3DMedia._TVSoundWaveStereo).Stop_()
+				MusikLevel5.Stop_()
 			ElseIf Level = 6 Then 
-				CType(MusikLevel6, TV3DMedia._TVSoundWaveStereo).Stop_()
+				MusikLevel6.Stop_()
 			End If
 			Global_Unload_Level()
 			
@@ -52,7 +52,7 @@ Partial Module modInput
 			Form1.PictureBox1.Visible = True
 			Form1.PictureBox1.BringToFront()
 			
-			CType(TV, QualaLin._TVEngine).SetViewport(Viewport3, True)
+			TV.SetViewport(Viewport3, True)
 			
 			Form1.PictureBox2.Enabled = False
 			Form1.PictureBox2.Visible = False
@@ -71,112 +71,112 @@ Partial Module modInput
 			Next I
 			
 			MainStatus = "Main Page"
-			CType(Effect, QualaLin._TVGraphicEffect).FadeIn(1000)
+			Effect.FadeIn(1000)
 		Else
 			' Player 2 uses W, A, S and D. Player 1 uses the arrow keys. Speed rises by 0.1 per
 			' frame up to HeroMaxSpeed.
-			If CType(Input, QualaLin._TVInputEngine).IsKeyPressed(QualaLin.CONST_TV_KEY.TV_KEY_W) Then
+			If Input.IsKeyPressed(QualaLin.CONST_TV_KEY.TV_KEY_W) Then
 				Speed(2) = Speed(2) + 0.1
 				If Speed(2) > HeroMaxSpeed(2) Then Speed(2) = HeroMaxSpeed(2)
 				If Speed(2) < 0 Then Speed(2) = 0
-				CType(Hero(2), QualaLin._TVActor2).MoveRelative(Speed(2), 0, 0)
+				Hero(2).MoveRelative(Speed(2), 0, 0)
 				' The gauge treats 15 as full scale, so a speed of 7.5 shows 50.
 				Form1.KecP2.Value = Speed(2) * 100 / 15
 				If HeroAnimasi(2) = "Static" Then
-					CType(Hero(2), QualaLin._TVActor2).SetAnimationByName("Dayung")
+					Hero(2).SetAnimationByName("Dayung")
 					HeroAnimasi(2) = "Dayung"
 				End If
 			End If
 			
 			' Braking takes off 0.5 per frame, five times the paddle gain, and never goes below
 			' zero.
-			If CType(Input, QualaLin._TVInputEngine).IsKeyPressed(QualaLin.CONST_TV_KEY.TV_KEY_S) Then
+			If Input.IsKeyPressed(QualaLin.CONST_TV_KEY.TV_KEY_S) Then
 				Speed(2) = Speed(2) - 0.5
 				If Speed(2) < 0 Then Speed(2) = 0
-				CType(Hero(2), QualaLin._TVActor2).MoveRelative(Speed(2), 0, 0)
+				Hero(2).MoveRelative(Speed(2), 0, 0)
 				Form1.KecP2.Value = Speed(2) * 100 / 15
 				If HeroAnimasi(2) = "Dayung" Then
-					CType(Hero(2), QualaLin._TVActor2).SetAnimationByName("Static")
+					Hero(2).SetAnimationByName("Static")
 					HeroAnimasi(2) = "Static"
 				End If
 			End If
 			
 			' With neither key held the boat coasts, losing Berat per frame until it stops.
-			If Not CType(Input, QualaLin._TVInputEngine).IsKeyPressed(QualaLin.CONST_TV_KEY.TV_KEY_W) And Not CType(Input, QualaLin._TVInputEngine).IsKeyPressed(QualaLin.CONST_TV_KEY.TV_KEY_S) Then
+			If Not Input.IsKeyPressed(QualaLin.CONST_TV_KEY.TV_KEY_W) And Not Input.IsKeyPressed(QualaLin.CONST_TV_KEY.TV_KEY_S) Then
 				Dayung = 0
 				Speed(2) = Speed(2) - Berat
 				If Speed(2) < 0 Then Speed(2) = 0
-				CType(Hero(2), QualaLin._TVActor2).MoveRelative(Speed(2), 0, 0)
+				Hero(2).MoveRelative(Speed(2), 0, 0)
 				Form1.KecP2.Value = Speed(2) * 100 / 15
 				If HeroAnimasi(2) = "Dayung" Then
-					CType(Hero(2), QualaLin._TVActor2).SetAnimationByName("Static")
+					Hero(2).SetAnimationByName("Static")
 					HeroAnimasi(2) = "Static"
 				End If
 			End If
 			
 			' Turning only works while the boat is moving. SudutY must change by the same 1.5 as
 			' RotateY, because the passenger placement below reads it.
-			If CType(Input, QualaLin._TVInputEngine).IsKeyPressed(QualaLin.CONST_TV_KEY.TV_KEY_D) Then
+			If Input.IsKeyPressed(QualaLin.CONST_TV_KEY.TV_KEY_D) Then
 				If Speed(2) > 0 Then
-					CType(Hero(2), QualaLin._TVActor2).RotateY(1.5, False)
+					Hero(2).RotateY(1.5, False)
 					SudutY(2) = SudutY(2) + 1.5
 				End If
 			End If
 			
-			If CType(Input, QualaLin._TVInputEngine).IsKeyPressed(QualaLin.CONST_TV_KEY.TV_KEY_A) Then
+			If Input.IsKeyPressed(QualaLin.CONST_TV_KEY.TV_KEY_A) Then
 				If Speed(2) > 0 Then
-					CType(Hero(2), QualaLin._TVActor2).RotateY(-1.5, False)
+					Hero(2).RotateY(-1.5, False)
 					SudutY(2) = SudutY(2) - 1.5
 				End If
 			End If
 			
-			If CType(Input, QualaLin._TVInputEngine).IsKeyPressed(QualaLin.CONST_TV_KEY.TV_KEY_UP) Then
+			If Input.IsKeyPressed(QualaLin.CONST_TV_KEY.TV_KEY_UP) Then
 				Speed(1) = Speed(1) + 0.1
 				If Speed(1) > HeroMaxSpeed(1) Then Speed(1) = HeroMaxSpeed(1)
 				If Speed(1) < 0 Then Speed(1) = 0
 				
-				CType(Hero(1), QualaLin._TVActor2).MoveRelative(Speed(1), 0, 0)
+				Hero(1).MoveRelative(Speed(1), 0, 0)
 				Form1.KecP1.Value = Speed(1) * 100 / 15
 				
 				If HeroAnimasi(1) = "Static" Then
-					CType(Hero(1), QualaLin._TVActor2).SetAnimationByName("Dayung")
+					Hero(1).SetAnimationByName("Dayung")
 					HeroAnimasi(1) = "Dayung"
 				End If
 			End If
 			
-			If CType(Input, QualaLin._TVInputEngine).IsKeyPressed(QualaLin.CONST_TV_KEY.TV_KEY_DOWN) Then
+			If Input.IsKeyPressed(QualaLin.CONST_TV_KEY.TV_KEY_DOWN) Then
 				Speed(1) = Speed(1) - 0.5
 				If Speed(1) < 0 Then Speed(1) = 0
-				CType(Hero(1), QualaLin._TVActor2).MoveRelative(Speed(1), 0, 0)
+				Hero(1).MoveRelative(Speed(1), 0, 0)
 				Form1.KecP1.Value = Speed(1) * 100 / 15
 				If HeroAnimasi(1) = "Dayung" Then
-					CType(Hero(1), QualaLin._TVActor2).SetAnimationByName("Static")
+					Hero(1).SetAnimationByName("Static")
 					HeroAnimasi(1) = "Static"
 				End If
 			End If
 			
-			If Not CType(Input, QualaLin._TVInputEngine).IsKeyPressed(QualaLin.CONST_TV_KEY.TV_KEY_DOWN) And Not CType(Input, QualaLin._TVInputEngine).IsKeyPressed(QualaLin.CONST_TV_KEY.TV_KEY_UP) Then
+			If Not Input.IsKeyPressed(QualaLin.CONST_TV_KEY.TV_KEY_DOWN) And Not Input.IsKeyPressed(QualaLin.CONST_TV_KEY.TV_KEY_UP) Then
 				Dayung = 0
 				Speed(1) = Speed(1) - Berat
 				If Speed(1) < 0 Then Speed(1) = 0
-				CType(Hero(1), QualaLin._TVActor2).MoveRelative(Speed(1), 0, 0)
+				Hero(1).MoveRelative(Speed(1), 0, 0)
 				Form1.KecP1.Value = Speed(1) * 100 / 15
 				If HeroAnimasi(1) = "Dayung" Then
-					CType(Hero(1), QualaLin._TVActor2).SetAnimationByName("Static")
+					Hero(1).SetAnimationByName("Static")
 					HeroAnimasi(1) = "Static"
 				End If
 			End If
 			
-			If CType(Input, QualaLin._TVInputEngine).IsKeyPressed(QualaLin.CONST_TV_KEY.TV_KEY_RIGHT) Then
+			If Input.IsKeyPressed(QualaLin.CONST_TV_KEY.TV_KEY_RIGHT) Then
 				If Speed(1) > 0 Then
-					CType(Hero(1), QualaLin._TVActor2).RotateY(1.5, False)
+					Hero(1).RotateY(1.5, False)
 					SudutY(1) = SudutY(1) + 1.5
 				End If
 			End If
 			
-			If CType(Input, QualaLin._TVInputEngine).IsKeyPressed(QualaLin.CONST_TV_KEY.TV_KEY_LEFT) Then
+			If Input.IsKeyPressed(QualaLin.CONST_TV_KEY.TV_KEY_LEFT) Then
 				If Speed(1) > 0 Then
-					CType(Hero(1), QualaLin._TVActor2).RotateY(-1.5, False)
+					Hero(1).RotateY(-1.5, False)
 					SudutY(1) = SudutY(1) - 1.5
 				End If
 			End If
@@ -188,8 +188,8 @@ Partial Module modInput
 			LL.y = 181.81818
 			LL.z = 0
 			
-			HeroNewPos(1) = CType(Hero(1), QualaLin._TVActor2).GetPosition
-			HeroCityNewPos(1) = CType(Hero(1), QualaLin._TVActor2).GetPosition
+			HeroNewPos(1) = Hero(1).GetPosition
+			HeroCityNewPos(1) = Hero(1).GetPosition
 			
 			' Both city positions use the fixed height -82, so the city test ignores the boat's
 			' own height.
@@ -203,8 +203,8 @@ Partial Module modInput
 			HeroLanggar(1) = Hero_Collision_City_Level3(HeroCityOldPos(1), HeroCityNewPos(1), 1)
 			If HeroLanggar(1) = False Then HeroLanggar(1) = Hero_Collision_Level3(HeroOldPos(1), HeroNewPos(1), 1)
 			
-			HeroNewPos(2) = CType(Hero(2), QualaLin._TVActor2).GetPosition
-			HeroCityNewPos(2) = CType(Hero(2), QualaLin._TVActor2).GetPosition
+			HeroNewPos(2) = Hero(2).GetPosition
+			HeroCityNewPos(2) = Hero(2).GetPosition
 			
 			HeroCityOldPos(2).y = -82
 			HeroCityNewPos(2).y = -82
@@ -216,21 +216,21 @@ Partial Module modInput
 			' A blocked boat goes back to its old x and z. The height is pinned to -76 in both
 			' branches.
 			If HeroLanggar(1) Then
-				CType(Hero(1), QualaLin._TVActor2).SetPosition(HeroOldPos(1).x, -76, HeroOldPos(1).z)
+				Hero(1).SetPosition(HeroOldPos(1).x, -76, HeroOldPos(1).z)
 			Else
-				CType(Hero(1), QualaLin._TVActor2).SetPosition(HeroNewPos(1).x, -76, HeroNewPos(1).z)
+				Hero(1).SetPosition(HeroNewPos(1).x, -76, HeroNewPos(1).z)
 			End If
 			
 			If HeroLanggar(2) Then
-				CType(Hero(2), QualaLin._TVActor2).SetPosition(HeroOldPos(2).x, -76, HeroOldPos(2).z)
+				Hero(2).SetPosition(HeroOldPos(2).x, -76, HeroOldPos(2).z)
 			Else
-				CType(Hero(2), QualaLin._TVActor2).SetPosition(HeroNewPos(2).x, -76, HeroNewPos(2).z)
+				Hero(2).SetPosition(HeroNewPos(2).x, -76, HeroNewPos(2).z)
 			End If
 			
 			' These are read after the collision step, so they hold the final position for this
 			' frame.
-			PosisiHero(1) = CType(Hero(1), QualaLin._TVActor2).GetPosition
-			PosisiHero(2) = CType(Hero(2), QualaLin._TVActor2).GetPosition
+			PosisiHero(1) = Hero(1).GetPosition
+			PosisiHero(2) = Hero(2).GetPosition
 			
 			' The speed bump check gets the unresolved new position, even when the boat was sent
 			' back.
@@ -241,42 +241,42 @@ Partial Module modInput
 				' z - 5cos - 4sin. At an angle of 0 that is (x+4, y+4, z-5). All eight seats use
 				' the same offset.
 				If AdaPenumpang(I, 1) Then
-					CType(Penumpang01(I), QualaLin._TVMesh).SetPosition((CType(Hero(I), QualaLin._TVActor2).GetPosition.x + 4 * CType(Math, QualaLin._TVMathLibrary).CosT(SudutY(I))) - 5 * CType(Math, QualaLin._TVMathLibrary).SinT(SudutY(I)), (CType(Hero(I), QualaLin._TVActor2).GetPosition.y + 4), CType(Hero(I), QualaLin._TVActor2).GetPosition.z - 5 * CType(Math, QualaLin._TVMathLibrary).CosT(SudutY(I)) - 4 * CType(Math, QualaLin._TVMathLibrary).SinT(SudutY(I)))
-					CType(Penumpang01(I), QualaLin._TVMesh).SetRotation(0, SudutY(I), 0)
+					Penumpang01(I).SetPosition((Hero(I).GetPosition.x + 4 * Math.CosT(SudutY(I))) - 5 * Math.SinT(SudutY(I)), (Hero(I).GetPosition.y + 4), Hero(I).GetPosition.z - 5 * Math.CosT(SudutY(I)) - 4 * Math.SinT(SudutY(I)))
+					Penumpang01(I).SetRotation(0, SudutY(I), 0)
 				End If
 				If AdaPenumpang(I, 2) Then
-					CType(Penumpang02(I), QualaLin._TVMesh).SetPosition((CType(Hero(I), QualaLin._TVActor2).GetPosition.x + 4 * CType(Math, QualaLin._TVMathLibrary).CosT(SudutY(I))) - 5 * CType(Math, QualaLin._TVMathLibrary).SinT(SudutY(I)), (CType(Hero(I), QualaLin._TVActor2).GetPosition.y + 4), CType(Hero(I), QualaLin._TVActor2).GetPosition.z - 5 * CType(Math, QualaLin._TVMathLibrary).CosT(SudutY(I)) - 4 * CType(Math, QualaLin._TVMathLibrary).SinT(SudutY(I)))
-					CType(Penumpang02(I), QualaLin._TVMesh).SetRotation(0, SudutY(I), 0)
+					Penumpang02(I).SetPosition((Hero(I).GetPosition.x + 4 * Math.CosT(SudutY(I))) - 5 * Math.SinT(SudutY(I)), (Hero(I).GetPosition.y + 4), Hero(I).GetPosition.z - 5 * Math.CosT(SudutY(I)) - 4 * Math.SinT(SudutY(I)))
+					Penumpang02(I).SetRotation(0, SudutY(I), 0)
 				End If
 				If AdaPenumpang(I, 3) Then
-					CType(Penumpang03(I), QualaLin._TVMesh).SetPosition((CType(Hero(I), QualaLin._TVActor2).GetPosition.x + 4 * CType(Math, QualaLin._TVMathLibrary).CosT(SudutY(I))) - 5 * CType(Math, QualaLin._TVMathLibrary).SinT(SudutY(I)), (CType(Hero(I), QualaLin._TVActor2).GetPosition.y + 4), CType(Hero(I), QualaLin._TVActor2).GetPosition.z - 5 * CType(Math, QualaLin._TVMathLibrary).CosT(SudutY(I)) - 4 * CType(Math, QualaLin._TVMathLibrary).SinT(SudutY(I)))
-					CType(Penumpang03(I), QualaLin._TVMesh).SetRotation(0, SudutY(I), 0)
+					Penumpang03(I).SetPosition((Hero(I).GetPosition.x + 4 * Math.CosT(SudutY(I))) - 5 * Math.SinT(SudutY(I)), (Hero(I).GetPosition.y + 4), Hero(I).GetPosition.z - 5 * Math.CosT(SudutY(I)) - 4 * Math.SinT(SudutY(I)))
+					Penumpang03(I).SetRotation(0, SudutY(I), 0)
 				End If
 				If AdaPenumpang(I, 4) Then
-					CType(Penumpang04(I), QualaLin._TVMesh).SetPosition((CType(Hero(I), QualaLin._TVActor2).GetPosition.x + 4 * CType(Math, QualaLin._TVMathLibrary).CosT(SudutY(I))) - 5 * CType(Math, QualaLin._TVMathLibrary).SinT(SudutY(I)), (CType(Hero(I), QualaLin._TVActor2).GetPosition.y + 4), CType(Hero(I), QualaLin._TVActor2).GetPosition.z - 5 * CType(Math, QualaLin._TVMathLibrary).CosT(SudutY(I)) - 4 * CType(Math, QualaLin._TVMathLibrary).SinT(SudutY(I)))
-					CType(Penumpang04(I), QualaLin._TVMesh).SetRotation(0, SudutY(I), 0)
+					Penumpang04(I).SetPosition((Hero(I).GetPosition.x + 4 * Math.CosT(SudutY(I))) - 5 * Math.SinT(SudutY(I)), (Hero(I).GetPosition.y + 4), Hero(I).GetPosition.z - 5 * Math.CosT(SudutY(I)) - 4 * Math.SinT(SudutY(I)))
+					Penumpang04(I).SetRotation(0, SudutY(I), 0)
 				End If
 				If AdaPenumpang(I, 5) Then
-					CType(Penumpang05(I), QualaLin._TVMesh).SetPosition((CType(Hero(I), QualaLin._TVActor2).GetPosition.x + 4 * CType(Math, QualaLin._TVMathLibrary).CosT(SudutY(I))) - 5 * CType(Math, QualaLin._TVMathLibrary).SinT(SudutY(I)), (CType(Hero(I), QualaLin._TVActor2).GetPosition.y + 4), CType(Hero(I), QualaLin._TVActor2).GetPosition.z - 5 * CType(Math, QualaLin._TVMathLibrary).CosT(SudutY(I)) - 4 * CType(Math, QualaLin._TVMathLibrary).SinT(SudutY(I)))
-					CType(Penumpang05(I), QualaLin._TVMesh).SetRotation(0, SudutY(I), 0)
+					Penumpang05(I).SetPosition((Hero(I).GetPosition.x + 4 * Math.CosT(SudutY(I))) - 5 * Math.SinT(SudutY(I)), (Hero(I).GetPosition.y + 4), Hero(I).GetPosition.z - 5 * Math.CosT(SudutY(I)) - 4 * Math.SinT(SudutY(I)))
+					Penumpang05(I).SetRotation(0, SudutY(I), 0)
 				End If
 				If AdaPenumpang(I, 6) Then
-					CType(Penumpang06(I), QualaLin._TVMesh).SetPosition((CType(Hero(I), QualaLin._TVActor2).GetPosition.x + 4 * CType(Math, QualaLin._TVMathLibrary).CosT(SudutY(I))) - 5 * CType(Math, QualaLin._TVMathLibrary).SinT(SudutY(I)), (CType(Hero(I), QualaLin._TVActor2).GetPosition.y + 4), CType(Hero(I), QualaLin._TVActor2).GetPosition.z - 5 * CType(Math, QualaLin._TVMathLibrary).CosT(SudutY(I)) - 4 * CType(Math, QualaLin._TVMathLibrary).SinT(SudutY(I)))
-					CType(Penumpang06(I), QualaLin._TVMesh).SetRotation(0, SudutY(I), 0)
+					Penumpang06(I).SetPosition((Hero(I).GetPosition.x + 4 * Math.CosT(SudutY(I))) - 5 * Math.SinT(SudutY(I)), (Hero(I).GetPosition.y + 4), Hero(I).GetPosition.z - 5 * Math.CosT(SudutY(I)) - 4 * Math.SinT(SudutY(I)))
+					Penumpang06(I).SetRotation(0, SudutY(I), 0)
 				End If
 				If AdaPenumpang(I, 7) Then
-					CType(Penumpang07(I), QualaLin._TVMesh).SetPosition((CType(Hero(I), QualaLin._TVActor2).GetPosition.x + 4 * CType(Math, QualaLin._TVMathLibrary).CosT(SudutY(I))) - 5 * CType(Math, QualaLin._TVMathLibrary).SinT(SudutY(I)), (CType(Hero(I), QualaLin._TVActor2).GetPosition.y + 4), CType(Hero(I), QualaLin._TVActor2).GetPosition.z - 5 * CType(Math, QualaLin._TVMathLibrary).CosT(SudutY(I)) - 4 * CType(Math, QualaLin._TVMathLibrary).SinT(SudutY(I)))
-					CType(Penumpang07(I), QualaLin._TVMesh).SetRotation(0, SudutY(I), 0)
+					Penumpang07(I).SetPosition((Hero(I).GetPosition.x + 4 * Math.CosT(SudutY(I))) - 5 * Math.SinT(SudutY(I)), (Hero(I).GetPosition.y + 4), Hero(I).GetPosition.z - 5 * Math.CosT(SudutY(I)) - 4 * Math.SinT(SudutY(I)))
+					Penumpang07(I).SetRotation(0, SudutY(I), 0)
 				End If
 				If AdaPenumpang(I, 8) Then
-					CType(Penumpang08(I), QualaLin._TVMesh).SetPosition((CType(Hero(I), QualaLin._TVActor2).GetPosition.x + 4 * CType(Math, QualaLin._TVMathLibrary).CosT(SudutY(I))) - 5 * CType(Math, QualaLin._TVMathLibrary).SinT(SudutY(I)), (CType(Hero(I), QualaLin._TVActor2).GetPosition.y + 4), CType(Hero(I), QualaLin._TVActor2).GetPosition.z - 5 * CType(Math, QualaLin._TVMathLibrary).CosT(SudutY(I)) - 4 * CType(Math, QualaLin._TVMathLibrary).SinT(SudutY(I)))
-					CType(Penumpang08(I), QualaLin._TVMesh).SetRotation(0, SudutY(I), 0)
+					Penumpang08(I).SetPosition((Hero(I).GetPosition.x + 4 * Math.CosT(SudutY(I))) - 5 * Math.SinT(SudutY(I)), (Hero(I).GetPosition.y + 4), Hero(I).GetPosition.z - 5 * Math.CosT(SudutY(I)) - 4 * Math.SinT(SudutY(I)))
+					Penumpang08(I).SetRotation(0, SudutY(I), 0)
 				End If
 			Next I
 			
 			' Animation speed grows with boat speed: 100 at rest and 150 at a speed of 5.
-			CType(Hero(1), QualaLin._TVActor2).PlayAnimation((100 + 10 * Speed(1)))
-			CType(Hero(2), QualaLin._TVActor2).PlayAnimation((100 + 10 * Speed(2)))
+			Hero(1).PlayAnimation((100 + 10 * Speed(1)))
+			Hero(2).PlayAnimation((100 + 10 * Speed(2)))
 			
 			
 		End If

@@ -12,11 +12,11 @@ Partial Module modInput
     Public Sub CheckInputLevel4_2Player()
 
         'Gerak Hero
-        HeroOldPos(1) = CType(Hero(1), _TVActor2).GetPosition
-        HeroCityOldPos(1) = CType(Hero(1), _TVActor2).GetPosition
+        HeroOldPos(1) = Hero(1).GetPosition
+        HeroCityOldPos(1) = Hero(1).GetPosition
 
-        HeroOldPos(2) = CType(Hero(2), _TVActor2).GetPosition
-        HeroCityOldPos(2) = CType(Hero(2), _TVActor2).GetPosition
+        HeroOldPos(2) = Hero(2).GetPosition
+        HeroCityOldPos(2) = Hero(2).GetPosition
 
         ' Pause is checked before resume in the same frame, so holding P and M together pauses and
         ' then resumes at once.
@@ -33,17 +33,17 @@ Partial Module modInput
         If Input.IsKeyPressed(CONST_TV_KEY.TV_KEY_ESCAPE) Then
             ' Stops the music of the current level. Level values outside 1 to 6 stop nothing.
             If Level = 1 Then
-                CType(MusikLevel1, _TVSoundWaveStereo).Stop_()
+                MusikLevel1.Stop_()
             ElseIf Level = 2 Then
-                CType(MusikLevel2, _TVSoundWaveStereo).Stop_()
+                MusikLevel2.Stop_()
             ElseIf Level = 3 Then
-                CType(MusikLevel3, _TVSoundWaveStereo).Stop_()
+                MusikLevel3.Stop_()
             ElseIf Level = 4 Then
-                CType(MusikLevel4, _TVSoundWaveStereo).Stop_()
+                MusikLevel4.Stop_()
             ElseIf Level = 5 Then
-                CType(MusikLevel5, _TVSoundWaveStereo).Stop_()
+                MusikLevel5.Stop_()
             ElseIf Level = 6 Then
-                CType(MusikLevel6, _TVSoundWaveStereo).Stop_()
+                MusikLevel6.Stop_()
             End If
             ' The level is unloaded before the menu controls are shown and the viewport is
             ' switched.
@@ -53,7 +53,7 @@ Partial Module modInput
             Form1.PictureBox1.Enabled = True
             Form1.PictureBox1.Visible = True
             Form1.PictureBox1.BringToFront()
-            CType(TV, _TVEngine).SetViewport(Viewport3, True)
+            TV.SetViewport(Viewport3, True)
             Form1.PictureBox2.Enabled = False
             Form1.PictureBox2.Visible = False
             Form1.PictureBox3.Enabled = False
@@ -69,16 +69,16 @@ Partial Module modInput
                 BecaAnimasi(I) = "Static"
             Next I
             MainStatus = "Main Page"
-            CType(Effect, _TVGraphicEffect).FadeIn(1000)
+            Effect.FadeIn(1000)
         Else
             If Input.IsKeyPressed(CONST_TV_KEY.TV_KEY_W) Then
                 If Speed(2) = 0 Then
-                    CType(Hero(2), _TVActor2).SetAnimationByName("Mulai")
-                    CType(Hero(2), _TVActor2).PlayAnimation(10)
-                    CType(Hero(2), _TVActor2).SetAnimationLoop(False)
+                    Hero(2).SetAnimationByName("Mulai")
+                    Hero(2).PlayAnimation(10)
+                    Hero(2).SetAnimationLoop(False)
                     HeroAnimasi(2) = "Mulai"
-                ElseIf Speed(2) > 0 And CType(Hero(2), _TVActor2).IsAnimationFinished = True And Input.IsKeyPressed(CONST_TV_KEY.TV_KEY_A) = False And Input.IsKeyPressed(CONST_TV_KEY.TV_KEY_D) = False Then
-                    CType(Hero(2), _TVActor2).SetAnimationByName("Static")
+                ElseIf Speed(2) > 0 And Hero(2).IsAnimationFinished = True And Input.IsKeyPressed(CONST_TV_KEY.TV_KEY_A) = False And Input.IsKeyPressed(CONST_TV_KEY.TV_KEY_D) = False Then
+                    Hero(2).SetAnimationByName("Static")
                     HeroAnimasi(2) = "Static"
                 End If
                 ' Adds 0.8 per frame, capped at HeroMaxSpeed. From rest, reaching 8 takes 10
@@ -86,7 +86,7 @@ Partial Module modInput
                 Speed(2) = Speed(2) + 0.8
                 If Speed(2) > HeroMaxSpeed(2) Then Speed(2) = HeroMaxSpeed(2)
                 If Speed(2) < 0 Then Speed(2) = 0
-                CType(Hero(2), _TVActor2).MoveRelative(Speed(2), 0, 0)
+                Hero(2).MoveRelative(Speed(2), 0, 0)
                 ' The gauge maps speed 15 to 100. For example, speed 7.5 gives 50 and speed 0.8
                 ' gives CInt(5.33) = 5.
                 Form1.KecP2.Value = CInt(Speed(2) * 100 / 15)
@@ -95,7 +95,7 @@ Partial Module modInput
                 ' Braking takes 0.5 per frame and never goes below 0.
                 Speed(2) = Speed(2) - 0.5
                 If Speed(2) < 0 Then Speed(2) = 0
-                CType(Hero(2), _TVActor2).MoveRelative(Speed(2), 0, 0)
+                Hero(2).MoveRelative(Speed(2), 0, 0)
                 Form1.KecP2.Value = CInt(Speed(2) * 100 / 15)
             End If
             ' With neither throttle nor brake held, speed drops by Berat each frame, down to 0.
@@ -105,53 +105,53 @@ Partial Module modInput
                 Dayung = 0
                 Speed(2) = Speed(2) - Berat
                 If Speed(2) < 0 Then Speed(2) = 0
-                CType(Hero(2), _TVActor2).MoveRelative(Speed(2), 0, 0)
+                Hero(2).MoveRelative(Speed(2), 0, 0)
                 Form1.KecP2.Value = CInt(Speed(2) * 100 / 15)
             End If
             If Input.IsKeyPressed(CONST_TV_KEY.TV_KEY_D) Then
                 ' Steering only works while moving. Each frame turns the actor 2 and adds the same
                 ' 2 to SudutY, so SudutY stays equal to the heading used for the passengers.
                 If Speed(2) > 0 Then
-                    CType(Hero(2), _TVActor2).RotateY(2)
+                    Hero(2).RotateY(2)
                     SudutY(2) = SudutY(2) + 2
                     ' Lean state machine. From Static, steering right starts LKi. From a left lean
                     ' (LKa), it plays the KaL transition instead.
                     If HeroAnimasi(2) = "Static" Then
-                        CType(Hero(2), _TVActor2).SetAnimationLoop(False)
-                        CType(Hero(2), _TVActor2).SetAnimationByName("LKi")
-                        CType(Hero(2), _TVActor2).PlayAnimation(5)
+                        Hero(2).SetAnimationLoop(False)
+                        Hero(2).SetAnimationByName("LKi")
+                        Hero(2).PlayAnimation(5)
                         HeroAnimasi(2) = "LKi"
                     ElseIf HeroAnimasi(2) = "LKa" Then
-                        CType(Hero(2), _TVActor2).SetAnimationLoop(False)
-                        CType(Hero(2), _TVActor2).SetAnimationByName("KaL")
-                        CType(Hero(2), _TVActor2).PlayAnimation(30)
+                        Hero(2).SetAnimationLoop(False)
+                        Hero(2).SetAnimationByName("KaL")
+                        Hero(2).PlayAnimation(30)
                         HeroAnimasi(2) = "KaL"
-                    ElseIf HeroAnimasi(2) = "KaL" And CType(Hero(2), _TVActor2).IsAnimationFinished = True Then
-                        CType(Hero(2), _TVActor2).SetAnimationLoop(False)
-                        CType(Hero(2), _TVActor2).SetAnimationByName("Static")
-                        CType(Hero(2), _TVActor2).PlayAnimation(10)
+                    ElseIf HeroAnimasi(2) = "KaL" And Hero(2).IsAnimationFinished = True Then
+                        Hero(2).SetAnimationLoop(False)
+                        Hero(2).SetAnimationByName("Static")
+                        Hero(2).PlayAnimation(10)
                         HeroAnimasi(2) = "Static"
                     End If
                 End If
             End If
             If Input.IsKeyPressed(CONST_TV_KEY.TV_KEY_A) Then
                 If Speed(2) > 0 Then
-                    CType(Hero(2), _TVActor2).RotateY(-2)
+                    Hero(2).RotateY(-2)
                     SudutY(2) = SudutY(2) - 2
                     If HeroAnimasi(2) = "Static" Then
-                        CType(Hero(2), _TVActor2).SetAnimationLoop(False)
-                        CType(Hero(2), _TVActor2).SetAnimationByName("LKa")
-                        CType(Hero(2), _TVActor2).PlayAnimation(5)
+                        Hero(2).SetAnimationLoop(False)
+                        Hero(2).SetAnimationByName("LKa")
+                        Hero(2).PlayAnimation(5)
                         HeroAnimasi(2) = "LKa"
                     ElseIf HeroAnimasi(2) = "LKi" Then
-                        CType(Hero(2), _TVActor2).SetAnimationLoop(False)
-                        CType(Hero(2), _TVActor2).SetAnimationByName("KiL")
-                        CType(Hero(2), _TVActor2).PlayAnimation(30)
+                        Hero(2).SetAnimationLoop(False)
+                        Hero(2).SetAnimationByName("KiL")
+                        Hero(2).PlayAnimation(30)
                         HeroAnimasi(2) = "KiL"
-                    ElseIf HeroAnimasi(2) = "KiL" And CType(Hero(2), _TVActor2).IsAnimationFinished = True Then
-                        CType(Hero(2), _TVActor2).SetAnimationLoop(False)
-                        CType(Hero(2), _TVActor2).SetAnimationByName("Static")
-                        CType(Hero(2), _TVActor2).PlayAnimation(10)
+                    ElseIf HeroAnimasi(2) = "KiL" And Hero(2).IsAnimationFinished = True Then
+                        Hero(2).SetAnimationLoop(False)
+                        Hero(2).SetAnimationByName("Static")
+                        Hero(2).PlayAnimation(10)
                         HeroAnimasi(2) = "Static"
                     End If
                 End If
@@ -160,9 +160,9 @@ Partial Module modInput
             ' transition states are left as they are.
             If Input.IsKeyPressed(CONST_TV_KEY.TV_KEY_A) = False And Input.IsKeyPressed(CONST_TV_KEY.TV_KEY_D) = False Then
                 If HeroAnimasi(2) = "LKa" Or HeroAnimasi(2) = "LKi" Then
-                    CType(Hero(2), _TVActor2).SetAnimationLoop(False)
-                    CType(Hero(2), _TVActor2).SetAnimationByName("Static")
-                    CType(Hero(2), _TVActor2).PlayAnimation(10)
+                    Hero(2).SetAnimationLoop(False)
+                    Hero(2).SetAnimationByName("Static")
+                    Hero(2).PlayAnimation(10)
                     HeroAnimasi(2) = "Static"
                 End If
             End If
@@ -171,83 +171,83 @@ Partial Module modInput
             '--------------------------------------------------------------------------------------------------------
             If Input.IsKeyPressed(CONST_TV_KEY.TV_KEY_UP) Then
                 If Speed(1) = 0 Then
-                    CType(Hero(1), _TVActor2).SetAnimationLoop(False)
-                    CType(Hero(1), _TVActor2).SetAnimationByName("Mulai")
-                    CType(Hero(1), _TVActor2).PlayAnimation(10)
+                    Hero(1).SetAnimationLoop(False)
+                    Hero(1).SetAnimationByName("Mulai")
+                    Hero(1).PlayAnimation(10)
                     HeroAnimasi(1) = "Mulai"
-                ElseIf Speed(1) > 0 And CType(Hero(1), _TVActor2).IsAnimationFinished = True And Input.IsKeyPressed(CONST_TV_KEY.TV_KEY_LEFT) = False And Input.IsKeyPressed(CONST_TV_KEY.TV_KEY_RIGHT) = False Then
-                    CType(Hero(1), _TVActor2).SetAnimationByName("Static")
+                ElseIf Speed(1) > 0 And Hero(1).IsAnimationFinished = True And Input.IsKeyPressed(CONST_TV_KEY.TV_KEY_LEFT) = False And Input.IsKeyPressed(CONST_TV_KEY.TV_KEY_RIGHT) = False Then
+                    Hero(1).SetAnimationByName("Static")
                     HeroAnimasi(1) = "Static"
                 End If
                 Speed(1) = Speed(1) + 0.8
                 If Speed(1) > HeroMaxSpeed(1) Then Speed(1) = HeroMaxSpeed(1)
                 If Speed(1) < 0 Then Speed(1) = 0
-                CType(Hero(1), _TVActor2).MoveRelative(Speed(1), 0, 0)
+                Hero(1).MoveRelative(Speed(1), 0, 0)
                 Form1.KecP1.Value = CInt(Speed(1) * 100 / 15)
             End If
             If Input.IsKeyPressed(CONST_TV_KEY.TV_KEY_DOWN) Then
                 Speed(1) = Speed(1) - 0.5
                 If Speed(1) < 0 Then Speed(1) = 0
-                CType(Hero(1), _TVActor2).MoveRelative(Speed(1), 0, 0)
+                Hero(1).MoveRelative(Speed(1), 0, 0)
                 Form1.KecP1.Value = CInt(Speed(1) * 100 / 15)
             End If
             If Input.IsKeyPressed(CONST_TV_KEY.TV_KEY_DOWN) = False And Input.IsKeyPressed(CONST_TV_KEY.TV_KEY_UP) = False Then
                 Dayung = 0
                 Speed(1) = Speed(1) - Berat
                 If Speed(1) < 0 Then Speed(1) = 0
-                CType(Hero(1), _TVActor2).MoveRelative(Speed(1), 0, 0)
+                Hero(1).MoveRelative(Speed(1), 0, 0)
                 Form1.KecP1.Value = CInt(Speed(1) * 100 / 15)
             End If
             If Input.IsKeyPressed(CONST_TV_KEY.TV_KEY_RIGHT) Then
                 If Speed(1) > 0 Then
-                    CType(Hero(1), _TVActor2).RotateY(2)
+                    Hero(1).RotateY(2)
                     SudutY(1) = SudutY(1) + 2
                     If HeroAnimasi(1) = "Static" Then
-                        CType(Hero(1), _TVActor2).SetAnimationLoop(False)
-                        CType(Hero(1), _TVActor2).SetAnimationByName("LKi")
-                        CType(Hero(1), _TVActor2).PlayAnimation(5)
+                        Hero(1).SetAnimationLoop(False)
+                        Hero(1).SetAnimationByName("LKi")
+                        Hero(1).PlayAnimation(5)
                         HeroAnimasi(1) = "LKi"
                     ElseIf HeroAnimasi(1) = "LKa" Then
-                        CType(Hero(1), _TVActor2).SetAnimationLoop(False)
-                        CType(Hero(1), _TVActor2).SetAnimationByName("KaL")
-                        CType(Hero(1), _TVActor2).PlayAnimation(30)
+                        Hero(1).SetAnimationLoop(False)
+                        Hero(1).SetAnimationByName("KaL")
+                        Hero(1).PlayAnimation(30)
                         HeroAnimasi(1) = "KaL"
-                    ElseIf HeroAnimasi(1) = "KaL" And CType(Hero(1), _TVActor2).IsAnimationFinished = True Then
-                        CType(Hero(1), _TVActor2).SetAnimationLoop(False)
-                        CType(Hero(1), _TVActor2).SetAnimationByName("Static")
-                        CType(Hero(1), _TVActor2).PlayAnimation(10)
+                    ElseIf HeroAnimasi(1) = "KaL" And Hero(1).IsAnimationFinished = True Then
+                        Hero(1).SetAnimationLoop(False)
+                        Hero(1).SetAnimationByName("Static")
+                        Hero(1).PlayAnimation(10)
                         HeroAnimasi(1) = "Static"
                     End If
                 End If
             End If
             If Input.IsKeyPressed(CONST_TV_KEY.TV_KEY_LEFT) Then
                 If Speed(1) > 0 Then
-                    CType(Hero(1), _TVActor2).RotateY(-2)
+                    Hero(1).RotateY(-2)
                     SudutY(1) = SudutY(1) - 2
                     If HeroAnimasi(1) = "Static" Then
-                        CType(Hero(1), _TVActor2).SetAnimationLoop(False)
-                        CType(Hero(1), _TVActor2).SetAnimationByName("LKa")
-                        CType(Hero(1), _TVActor2).PlayAnimation(5)
+                        Hero(1).SetAnimationLoop(False)
+                        Hero(1).SetAnimationByName("LKa")
+                        Hero(1).PlayAnimation(5)
                         HeroAnimasi(1) = "LKa"
                     ElseIf HeroAnimasi(1) = "LKi" Then
-                        CType(Hero(1), _TVActor2).SetAnimationLoop(False)
-                        CType(Hero(1), _TVActor2).SetAnimationByName("KiL")
-                        CType(Hero(1), _TVActor2).PlayAnimation(30)
+                        Hero(1).SetAnimationLoop(False)
+                        Hero(1).SetAnimationByName("KiL")
+                        Hero(1).PlayAnimation(30)
                         HeroAnimasi(1) = "KiL"
-                    ElseIf HeroAnimasi(1) = "KiL" And CType(Hero(1), _TVActor2).IsAnimationFinished = True Then
-                        CType(Hero(1), _TVActor2).SetAnimationLoop(False)
-                        CType(Hero(1), _TVActor2).SetAnimationByName("Static")
-                        CType(Hero(1), _TVActor2).PlayAnimation(10)
+                    ElseIf HeroAnimasi(1) = "KiL" And Hero(1).IsAnimationFinished = True Then
+                        Hero(1).SetAnimationLoop(False)
+                        Hero(1).SetAnimationByName("Static")
+                        Hero(1).PlayAnimation(10)
                         HeroAnimasi(1) = "Static"
                     End If
                 End If
             End If
             If Input.IsKeyPressed(CONST_TV_KEY.TV_KEY_RIGHT) = False And Input.IsKeyPressed(CONST_TV_KEY.TV_KEY_LEFT) = False Then
                 If HeroAnimasi(1) = "LKa" Or HeroAnimasi(1) = "LKi" Then
-                    CType(Hero(1), _TVActor2).SetAnimationLoop(False)
-                    CType(Hero(1), _TVActor2).SetAnimationByName("Static")
+                    Hero(1).SetAnimationLoop(False)
+                    Hero(1).SetAnimationByName("Static")
                     ' Player 1 plays this reset at 1, where player 2 uses 10.
-                    CType(Hero(1), _TVActor2).PlayAnimation(1)
+                    Hero(1).PlayAnimation(1)
                     HeroAnimasi(1) = "Static"
                 End If
             End If
@@ -257,8 +257,8 @@ Partial Module modInput
 
             ' The new positions are read after all MoveRelative calls, so they include the whole
             ' movement for this frame.
-            HeroNewPos(1) = CType(Hero(1), _TVActor2).GetPosition
-            HeroCityNewPos(1) = CType(Hero(1), _TVActor2).GetPosition
+            HeroNewPos(1) = Hero(1).GetPosition
+            HeroCityNewPos(1) = Hero(1).GetPosition
             ' y is zeroed on the city pair so the city check compares positions on the ground
             ' plane only. The other check gets the unflattened positions.
             HeroCityOldPos(1).y = 0
@@ -271,8 +271,8 @@ Partial Module modInput
             If HeroLanggar(1) = False Then
                 HeroLanggar(1) = Hero_Collision_Level4(HeroOldPos(1), HeroNewPos(1), 1)
             End If
-            HeroNewPos(2) = CType(Hero(2), _TVActor2).GetPosition
-            HeroCityNewPos(2) = CType(Hero(2), _TVActor2).GetPosition
+            HeroNewPos(2) = Hero(2).GetPosition
+            HeroCityNewPos(2) = Hero(2).GetPosition
             HeroCityOldPos(2).y = 0
             HeroCityNewPos(2).y = 0
 
@@ -285,20 +285,20 @@ Partial Module modInput
             If HeroLanggar(1) = True Then
                 ' On a hit only x and z go back to the old position. In both branches y is forced
                 ' to 5, so the pedicab height stays fixed.
-                CType(Hero(1), _TVActor2).SetPosition(HeroOldPos(1).x, 5, HeroOldPos(1).z)
+                Hero(1).SetPosition(HeroOldPos(1).x, 5, HeroOldPos(1).z)
             Else
-                CType(Hero(1), _TVActor2).SetPosition(HeroNewPos(1).x, 5, HeroNewPos(1).z)
+                Hero(1).SetPosition(HeroNewPos(1).x, 5, HeroNewPos(1).z)
             End If
 
             If HeroLanggar(2) = True Then
-                CType(Hero(2), _TVActor2).SetPosition(HeroOldPos(2).x, 5, HeroOldPos(2).z)
+                Hero(2).SetPosition(HeroOldPos(2).x, 5, HeroOldPos(2).z)
             Else
-                CType(Hero(2), _TVActor2).SetPosition(HeroNewPos(2).x, 5, HeroNewPos(2).z)
+                Hero(2).SetPosition(HeroNewPos(2).x, 5, HeroNewPos(2).z)
             End If
             ' Read after the collision correction, so the passengers follow the position actually
             ' kept.
-            PosisiHero(1) = CType(Hero(1), _TVActor2).GetPosition
-            PosisiHero(2) = CType(Hero(2), _TVActor2).GetPosition
+            PosisiHero(1) = Hero(1).GetPosition
+            PosisiHero(2) = Hero(2).GetPosition
 
             ' Speed bumps get the old and new positions as read before the collision correction.
             Hero_SpeedBump_Level4(HeroOldPos(1), HeroNewPos(1), 1)
@@ -309,44 +309,44 @@ Partial Module modInput
             ' (0, 13, 1).
             For I = 1 To 2
                 If AdaPenumpang(I, 1) = True Then
-                    CType(Penumpang01(I), _TVMesh).SetPosition(PosisiHero(I).x + (1 * Math.SinT(SudutY(I))), PosisiHero(I).y + 13, PosisiHero(I).z + (1 * Math.CosT(SudutY(I))))
-                    CType(Penumpang01(I), _TVMesh).SetRotation(0, SudutY(I), 0)
+                    Penumpang01(I).SetPosition(PosisiHero(I).x + (1 * Math.SinT(SudutY(I))), PosisiHero(I).y + 13, PosisiHero(I).z + (1 * Math.CosT(SudutY(I))))
+                    Penumpang01(I).SetRotation(0, SudutY(I), 0)
                 End If
                 If AdaPenumpang(I, 2) = True Then
-                    CType(Penumpang02(I), _TVMesh).SetPosition(PosisiHero(I).x + (1 * Math.SinT(SudutY(I))), PosisiHero(I).y + 13, PosisiHero(I).z + (1 * Math.CosT(SudutY(I))))
-                    CType(Penumpang02(I), _TVMesh).SetRotation(0, SudutY(I), 0)
+                    Penumpang02(I).SetPosition(PosisiHero(I).x + (1 * Math.SinT(SudutY(I))), PosisiHero(I).y + 13, PosisiHero(I).z + (1 * Math.CosT(SudutY(I))))
+                    Penumpang02(I).SetRotation(0, SudutY(I), 0)
                 End If
                 If AdaPenumpang(I, 3) = True Then
-                    CType(Penumpang03(I), _TVMesh).SetPosition(PosisiHero(I).x + (1 * Math.SinT(SudutY(I))), PosisiHero(I).y + 13, PosisiHero(I).z + (1 * Math.CosT(SudutY(I))))
-                    CType(Penumpang03(I), _TVMesh).SetRotation(0, SudutY(I), 0)
+                    Penumpang03(I).SetPosition(PosisiHero(I).x + (1 * Math.SinT(SudutY(I))), PosisiHero(I).y + 13, PosisiHero(I).z + (1 * Math.CosT(SudutY(I))))
+                    Penumpang03(I).SetRotation(0, SudutY(I), 0)
                 End If
                 If AdaPenumpang(I, 4) = True Then
-                    CType(Penumpang04(I), _TVMesh).SetPosition(PosisiHero(I).x + (1 * Math.SinT(SudutY(I))), PosisiHero(I).y + 13, PosisiHero(I).z + (1 * Math.CosT(SudutY(I))))
-                    CType(Penumpang04(I), _TVMesh).SetRotation(0, SudutY(I), 0)
+                    Penumpang04(I).SetPosition(PosisiHero(I).x + (1 * Math.SinT(SudutY(I))), PosisiHero(I).y + 13, PosisiHero(I).z + (1 * Math.CosT(SudutY(I))))
+                    Penumpang04(I).SetRotation(0, SudutY(I), 0)
                 End If
                 If AdaPenumpang(I, 5) = True Then
-                    CType(Penumpang05(I), _TVMesh).SetPosition(PosisiHero(I).x + (1 * Math.SinT(SudutY(I))), PosisiHero(I).y + 13, PosisiHero(I).z + (1 * Math.CosT(SudutY(I))))
-                    CType(Penumpang05(I), _TVMesh).SetRotation(0, SudutY(I), 0)
+                    Penumpang05(I).SetPosition(PosisiHero(I).x + (1 * Math.SinT(SudutY(I))), PosisiHero(I).y + 13, PosisiHero(I).z + (1 * Math.CosT(SudutY(I))))
+                    Penumpang05(I).SetRotation(0, SudutY(I), 0)
                 End If
                 If AdaPenumpang(I, 6) = True Then
-                    CType(Penumpang06(I), _TVMesh).SetPosition(PosisiHero(I).x + (1 * Math.SinT(SudutY(I))), PosisiHero(I).y + 13, PosisiHero(I).z + (1 * Math.CosT(SudutY(I))))
-                    CType(Penumpang06(I), _TVMesh).SetRotation(0, SudutY(I), 0)
+                    Penumpang06(I).SetPosition(PosisiHero(I).x + (1 * Math.SinT(SudutY(I))), PosisiHero(I).y + 13, PosisiHero(I).z + (1 * Math.CosT(SudutY(I))))
+                    Penumpang06(I).SetRotation(0, SudutY(I), 0)
                 End If
                 If AdaPenumpang(I, 7) = True Then
-                    CType(Penumpang07(I), _TVMesh).SetPosition(PosisiHero(I).x + (1 * Math.SinT(SudutY(I))), PosisiHero(I).y + 13, PosisiHero(I).z + (1 * Math.CosT(SudutY(I))))
-                    CType(Penumpang07(I), _TVMesh).SetRotation(0, SudutY(I), 0)
+                    Penumpang07(I).SetPosition(PosisiHero(I).x + (1 * Math.SinT(SudutY(I))), PosisiHero(I).y + 13, PosisiHero(I).z + (1 * Math.CosT(SudutY(I))))
+                    Penumpang07(I).SetRotation(0, SudutY(I), 0)
                 End If
                 If AdaPenumpang(I, 8) = True Then
-                    CType(Penumpang08(I), _TVMesh).SetPosition(PosisiHero(I).x + (1 * Math.SinT(SudutY(I))), PosisiHero(I).y + 13, PosisiHero(I).z + (1 * Math.CosT(SudutY(I))))
-                    CType(Penumpang08(I), _TVMesh).SetRotation(0, SudutY(I), 0)
+                    Penumpang08(I).SetPosition(PosisiHero(I).x + (1 * Math.SinT(SudutY(I))), PosisiHero(I).y + 13, PosisiHero(I).z + (1 * Math.CosT(SudutY(I))))
+                    Penumpang08(I).SetRotation(0, SudutY(I), 0)
                 End If
             Next I
 
             ' Runs last, so it sets the playback rate for the frame over the rates set by the
             ' earlier PlayAnimation calls. The rate grows with speed: 100 at rest and 150 at speed
             ' 5.
-            CType(Hero(1), _TVActor2).PlayAnimation(100 + (10 * Speed(1)))
-            CType(Hero(2), _TVActor2).PlayAnimation(100 + (10 * Speed(2)))
+            Hero(1).PlayAnimation(100 + (10 * Speed(1)))
+            Hero(2).PlayAnimation(100 + (10 * Speed(2)))
 
         End If
 
