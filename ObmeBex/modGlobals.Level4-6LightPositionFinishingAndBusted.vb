@@ -264,7 +264,6 @@ Partial Module modGlobals
                 BustedHero1 = True
                 FinishingTime = 0
                 If BustedHero2 Then
-                    FinishingTime = 0
                     Global_Lossing()
                     Exit Sub
                 End If
@@ -307,7 +306,6 @@ Partial Module modGlobals
                 BustedHero2 = True
                 FinishingTime = 0
                 If BustedHero1 Then
-                    FinishingTime = 0
                     Global_Lossing()
                     Exit Sub
                 End If
