@@ -77,8 +77,8 @@ Public Class Form1
         ' A click made while a level runs is not for the menu that comes back after it.
         Clicked = False
         If Not LevelLoading Then Exit Sub
-        ' The split-screen winning pages are drawn and shown by Global_Winning itself.
-        If Player = 2 And Status Like "Player ? Win" Then Exit Sub
+        ' The split-screen winning and busted pages are drawn and shown by Global_Winning and Global_Lossing.
+        If Player = 2 And (Status Like "Player ? Win" Or Status = "Lossing Level " & Level) Then Exit Sub
         If Player = 1 Then
             TV.SetViewport(Viewport3)
             TV.RenderToScreen()

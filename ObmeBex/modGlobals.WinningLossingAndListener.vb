@@ -289,8 +289,15 @@ Partial Module modGlobals
             If FinishingTime < 40 Then
                 Status = "Lossing Level " & Level
 
+                TV.SetViewport(Viewport1)
+                TV.Clear(False)
                 Screen.DRAW_Texture(Glob.GetTex("Busted"), 0, 0, Form1.PictureBox2.Width, Form1.PictureBox2.Height)
+                TV.RenderToScreen()
+
+                TV.SetViewport(Viewport2)
+                TV.Clear(False)
                 Screen.DRAW_Texture(Glob.GetTex("Busted"), 0, 0, Form1.PictureBox3.Width, Form1.PictureBox3.Height)
+                TV.RenderToScreen()
             Else
                 FinishingTime = 0
 
